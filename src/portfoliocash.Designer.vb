@@ -1,0 +1,76 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class portfoliocash
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.chartpie = New ChartDirector.WinChartViewer()
+        Me.btnclose = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        CType(Me.chartpie, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'chartpie
+        '
+        Me.chartpie.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.chartpie.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.chartpie.Location = New System.Drawing.Point(0, 0)
+        Me.chartpie.Name = "chartpie"
+        Me.chartpie.Size = New System.Drawing.Size(838, 459)
+        Me.chartpie.TabIndex = 13
+        Me.chartpie.TabStop = False
+        '
+        'btnclose
+        '
+        Me.btnclose.Location = New System.Drawing.Point(763, 437)
+        Me.btnclose.Name = "btnclose"
+        Me.btnclose.Size = New System.Drawing.Size(75, 23)
+        Me.btnclose.TabIndex = 16
+        Me.btnclose.Text = "Close"
+        Me.btnclose.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 437)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(838, 22)
+        Me.StatusStrip1.TabIndex = 15
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'portfoliocash
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(838, 459)
+        Me.Controls.Add(Me.btnclose)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.chartpie)
+        Me.Name = "portfoliocash"
+        Me.Text = "portfoliocash"
+        CType(Me.chartpie, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents chartpie As ChartDirector.WinChartViewer
+    Friend WithEvents btnclose As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+End Class
