@@ -77,6 +77,70 @@ Public Class Backtesting
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs AIM over the symbol's daily closes from startdate to Enddate: the first day buys shares
+    ''' with the investment less its base cash part, and each day then trades as AIM advises. Every day
+    ''' goes into AimSims for the grid and into temptable for the charts.
+    ''' </summary>
+    Private Sub btnsimulate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            textboxcheck()
+            For Each field As Control In New Control() {TxtBuySafe, TxtSellSafe, TxtStockqty, TxtMintradeamount, Cmbsymbol, startdate, Enddate}
+                If ErrorBacktesting.GetError(field) <> "" Then Exit Sub
+            Next
+            Symbol = Cmbsymbol.SelectedValue
+            If rebacktesting = False Then
+                URL = My.Settings.smartstockweb & "/websmartstock/downloadhistory/Default.aspx?symbol=" & Symbol & "_NS"
+                globalVar.DownloadPrice(URL, Symbol)
+                rebacktesting = True
+            End If
+            ' The file is newest first; the days in range are kept oldest first.
+            Dim days As New List(Of String())
+            Using fileReader As New FileIO.TextFieldParser(My.Application.Info.DirectoryPath & "\Price\" & Symbol & ".csv")
+                fileReader.SetDelimiters(",")
+                Do While Not fileReader.EndOfData
+                    Dim rowFields As String() = fileReader.ReadFields()
+                    If rowFields(0) <> "Date" AndAlso CDate(rowFields(0)) >= startdate.Value.Date AndAlso CDate(rowFields(0)) <= Enddate.Value.Date Then days.Insert(0, rowFields)
+                Loop
+            End Using
+            Array.Clear(AimSims, 0, AimSims.Length)
+            temptable = New DataTable
+            For Each column As String In {"price", "stocktrade", "sdate", "stockqty", "buyandhold", "smartstock", "portfolio", "cash", "difference"}
+                temptable.Columns.Add(column)
+            Next
+            If days.Count = 0 Then Exit Sub
+            Dim investment As Double = Val(TxtStockqty.Text)
+            Dim firstprice As Double = CDbl(days(0)(4))
+            Dim shares As Integer = Int((investment - investment * basepercent / 100) / firstprice)
+            Dim aimtest As New AIM
+            aimtest.SPrice = firstprice
+            aimtest.MinTradeQty = Val(TxtMintradeamount.Text) / firstprice
+            aimtest.StockQty = shares
+            aimtest.Portcash = investment - shares * firstprice
+            aimtest.Aimport = shares * firstprice
+            For i As Integer = 0 To days.Count - 1
+                Dim price As Double = CDbl(days(i)(4))
+                aimtest.SPrice = price
+                aimtest.BuySafe = Val(TxtBuySafe.Text)
+                aimtest.SellSafe = Val(TxtSellSafe.Text)
+                aimtest.SNextBuyTrade = 0
+                aimtest.SNextSellTrade = 0
+                aimtest.Aimport = aimtest.Aimport
+                aimtest.Portcash = aimtest.Portcash
+                aimtest.StockQty = aimtest.StockQty
+                aimtest.Tradeqty = ""
+                Dim smartstock As Double = aimtest.Portcash + aimtest.StockQty * price
+                Dim buyandhold As Double = investment / firstprice * price
+                AimSims(i) = New Aimdata(CDate(days(i)(0)), aimtest.Portcash, price, aimtest.StockQty, aimtest.Tradeqty, aimtest.Aimport, smartstock, buyandhold, smartstock - buyandhold)
+                temptable.Rows.Add(price, aimtest.Tradeqty, AimSims(i).sdate, aimtest.StockQty, buyandhold, smartstock, aimtest.Aimport, aimtest.Portcash, smartstock - buyandhold)
+            Next
+            SimtradesDataGridView.DataSource = AimSims
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
+            globalVar.uploaderror(ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try

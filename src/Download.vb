@@ -74,6 +74,46 @@ Public Class Download
     End Sub
 
 
+    ''' <summary>
+    ''' Downloads the chosen symbol's history, shows its rows and keeps its columns in the price
+    ''' arrays; the chart is drawn again only for a newly chosen symbol.
+    ''' </summary>
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+        Try
+            symbol = CmbSymbol.SelectedValue
+            Url = My.Settings.smartstockweb & "/websmartstock/downloadhistory/Default.aspx?symbol=" & symbol & "_NS"
+            DownloadPrice(Url, symbol)
+            Dim history As New DataTable
+            Using parser As New TextFieldParser(My.Application.Info.DirectoryPath & "\Price\" & symbol & ".csv")
+                parser.SetDelimiters(",")
+                For Each field As String In parser.ReadFields()
+                    history.Columns.Add(field)
+                Next
+                Do While Not parser.EndOfData
+                    history.Rows.Add(parser.ReadFields())
+                Loop
+            End Using
+            j = history.Rows.Count
+            ReDim timeStamps(j - 1), openData(j - 1), highData(j - 1), lowData(j - 1), closeData(j - 1), volData(j - 1)
+            For i As Integer = 0 To j - 1
+                timeStamps(i) = CDate(history.Rows(i)(0))
+                openData(i) = CDbl(history.Rows(i)(1))
+                highData(i) = CDbl(history.Rows(i)(2))
+                lowData(i) = CDbl(history.Rows(i)(3))
+                closeData(i) = CDbl(history.Rows(i)(4))
+                volData(i) = CDbl(history.Rows(i)(5))
+            Next
+            RadGridView1.DataSource = history
+            If redraw = False Then
+                createChart(chartpriceregion, symbol)
+                redraw = True
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
+            uploaderror(ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         Try
             Me.Close()

@@ -24,7 +24,7 @@ Public Class LoginForm1
                 If Reader.HasRows = True Then
                     Reader.Read()
                     userid = Reader("pkuserid")
-                    MDIParent.RadPanelBar1.Enabled = True
+                    My.Forms.MDIParent.RadPanelBar1.Enabled = True
                     Reader.Close()
                     Me.Close()
                     Exit Sub
@@ -34,7 +34,7 @@ Public Class LoginForm1
             End If
 
 
-            udata = "http://203.0.113.10/websmartstock/smartstockusers/default.aspx?userdata=" & txtusername.Text & ""
+            udata = My.Settings.smartstockweb & "/websmartstock/smartstockusers/default.aspx?userdata=" & txtusername.Text & ""
             If My.Computer.FileSystem.FileExists(fileReader) Then
                 My.Computer.FileSystem.DeleteFile(fileReader)
             End If
@@ -72,7 +72,7 @@ Public Class LoginForm1
                         End If
 
 
-                        MDIParent.RadPanelBar1.Enabled = True
+                        My.Forms.MDIParent.RadPanelBar1.Enabled = True
                     End If
 
                 Loop
@@ -104,7 +104,7 @@ Public Class LoginForm1
                         Return False
                     Else
                         checkforpposts = True
-                        MDIParent.RadPanelBar1.Enabled = True
+                        My.Forms.MDIParent.RadPanelBar1.Enabled = True
                         Return True
                     End If
 
@@ -134,7 +134,7 @@ Public Class LoginForm1
 
             If conn.State = ConnectionState.Closed Then conn.Open()
 
-            MDIParent.RadPanelBar1.Enabled = False
+            My.Forms.MDIParent.RadPanelBar1.Enabled = False
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "error")

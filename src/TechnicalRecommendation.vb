@@ -29,7 +29,7 @@ Public Class TechnicalRecommendation
             ' The history is downloaded only once per selected symbol; later runs reread the CSV
             ' already on disk.
             If chartredraw = False Then
-                Dim chartlocation As String = "http://203.0.113.10/websmartstock/downloadhistory/Default.aspx?symbol=" & ticket & "_NS"
+                Dim chartlocation As String = My.Settings.smartstockweb & "/websmartstock/downloadhistory/Default.aspx?symbol=" & ticket & "_NS"
                 Filename = My.Application.Info.DirectoryPath & "\history\" & ticket & ".csv"
                 If My.Computer.FileSystem.FileExists(Filename) = True Then
                     ' DownloadFile without the overwrite argument throws if the target exists, so

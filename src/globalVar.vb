@@ -74,7 +74,7 @@ Module globalVar
             Dim lookuprequest As Net.WebRequest
             Dim lookupresponse As Net.WebResponse
             Dim lookupuri As Uri
-            lookupuri = New Uri("http://www.google.com/")
+            lookupuri = New Uri(My.Settings.checkurl)
             lookuprequest = Net.WebRequest.Create(lookupuri)
             lookupresponse = lookuprequest.GetResponse
             lookupresponse.Close()
@@ -101,7 +101,7 @@ Module globalVar
             IsConnection()
         End If
         If internetconn = True Then
-            Dim urlsyms As String = "http://nseindia.com/content/equities/EQUITY_L.csv"
+            Dim urlsyms As String = My.Settings.nseweb & "/content/equities/EQUITY_L.csv"
             Dim PathSym As String = My.Application.Info.DirectoryPath & "\" & "EQUITY_L.csv"
             ' Deleted first so the new download replaces the old symbol file instead of throwing.
             If My.Computer.FileSystem.FileExists(PathSym) = True Then

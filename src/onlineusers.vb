@@ -12,7 +12,7 @@ Public Class onlineusers
             ' Only a closed connection gets the connection string set and is opened; an open one
             ' is used as it is.
             If mysqlconn.State = ConnectionState.Closed Then
-                mysqlconn.ConnectionString = "Server=203.0.113.10;Database=C00000_sampledb;Uid=C00000_sampleuser;Pwd=<password>;"
+                mysqlconn.ConnectionString = My.Settings.forumdb
                 mysqlconn.Open()
             End If
 

@@ -25,7 +25,7 @@ Public Class stockdatabase
         DataGridView1.Columns.Item(1).HeaderText = "Symbol"
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         State = StateEnum.StateIdle
         StateChange()
         Try
@@ -58,13 +58,13 @@ Public Class stockdatabase
             ctrl.DataBindings.Clear()
         Next
     End Sub
-    Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Add_Button.Click
         State = StateEnum.StateNew
 
         StateChange()
     End Sub
 
-    Private Sub UpdateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Update_button.Click
         State = StateEnum.StateEdit
         StateChange()
         ' Move the binding position to the selected grid row first, so the text boxes bound below

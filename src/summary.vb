@@ -22,7 +22,7 @@ Public Class summary
             Else
                 prevdate = Now.Date.AddDays(-1)
             End If
-            Dim file_name As String = "http://www.nseindia.com/content/historical/EQUITIES/2009/" & prevdate.Date.ToString("MMM").ToUpper & "/cm" & prevdate.Date.ToString("ddMMMyyyy").ToUpper & "bhav.csv"
+            Dim file_name As String = My.Settings.nseweb & "/content/historical/EQUITIES/2009/" & prevdate.Date.ToString("MMM").ToUpper & "/cm" & prevdate.Date.ToString("ddMMMyyyy").ToUpper & "bhav.csv"
             ' The saved copy is keyed by the numeric ddMMyyyy date under the history folder. Once
             ' it exists, it is reused for that date instead of being downloaded again.
             path = My.Application.Info.DirectoryPath & "\history\cm" & prevdate.Date.ToString("ddMMyyyy") & "bhav.csv"
@@ -87,7 +87,7 @@ Public Class summary
 
         Catch ex As Exception
             If ex.Message.StartsWith("Remote") Then
-                Dim file_name As String = "http://www.nseindia.com/content/historical/EQUITIES/2009/" & (Now.Date.AddDays(-3)).ToString("MMM").ToUpper & "/cm" & (Now.Date).ToString("ddMMMyyyy").ToUpper & "bhav.csv"
+                Dim file_name As String = My.Settings.nseweb & "/content/historical/EQUITIES/2009/" & (Now.Date.AddDays(-3)).ToString("MMM").ToUpper & "/cm" & (Now.Date).ToString("ddMMMyyyy").ToUpper & "bhav.csv"
             End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
             ' The error is shown to the user first and then passed to uploaderror with its stack

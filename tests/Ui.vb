@@ -1,0 +1,101 @@
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports Smartstock
+Imports App = Smartstock.My.MyProject
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the tests' steps on one thread with a message loop, as the program runs. Message boxes are
+''' answered with Reply and their captions and texts kept in Messages; the next modal form that is
+''' not a message box is handed to Dialog.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Public Reply As DialogResult = DialogResult.OK
+    Public Dialog As Action(Of Form)
+    Private host As Form
+
+    Private Sub StartLoop()
+        Dim ready As New ManualResetEvent(False)
+        Dim loopThread As New Thread(Sub()
+                                         host = New Form
+                                         host.Handle.ToInt32()
+                                         Dim answer As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                                         AddHandler answer.Tick, AddressOf Answer_Tick
+                                         ready.Set()
+                                         Application.Run()
+                                     End Sub)
+        loopThread.SetApartmentState(ApartmentState.STA)
+        loopThread.IsBackground = True
+        loopThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    Public Sub Run(ByVal steps As Action)
+        If host Is Nothing Then StartLoop()
+        Dim failure As ExceptionDispatchInfo = Nothing
+        host.Invoke(Sub()
+                        Try
+                            steps()
+                        Catch ex As Exception
+                            failure = ExceptionDispatchInfo.Capture(ex)
+                        End Try
+                    End Sub)
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>Handles the program's events until the modal steps it started are done.</summary>
+    Public Sub Pump()
+        Do
+            Application.DoEvents()
+        Loop While Dialog IsNot Nothing OrElse Application.OpenForms.OfType(Of LoginForm1).Any
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program as a user does, on a fresh database: the main window, whose sign-in dialog
+    ''' gets the name and OK (and is closed when it stays open, as for a refused name).
+    ''' </summary>
+    Public Sub Start(ByVal name As String)
+        Run(Sub()
+                Messages.Clear()
+                Reply = DialogResult.OK
+                globalVar.userid = 0
+                globalVar.conn.Close()
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "smartstock.mdb"))
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, name & ".csv"))
+                Dialog = Sub(login)
+                             CType(login, LoginForm1).txtusername.Text = name
+                             CType(login, LoginForm1).OK.PerformClick()
+                             If Not login.IsDisposed Then login.Close()
+                         End Sub
+                App.Forms.MDIParent.Show()
+                Pump()
+            End Sub)
+    End Sub
+
+    ''' <summary>Clicks an entry of the main window's entry bar.</summary>
+    Public Sub Entry(ByVal text As String)
+        App.Forms.MDIParent.RadPanelBar1.Controls.OfType(Of Button).First(Function(b) b.Text = text).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Closes the main window with every form in it.</summary>
+    Public Sub Finish()
+        Run(Sub() App.Forms.MDIParent.Close())
+    End Sub
+
+    Private Sub Answer_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList
+            If open.GetType.Name = "MessageBoxForm" Then
+                Dim text As Object = open.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(open)
+                Messages.Add(open.Text & ": " & CStr(text))
+                open.DialogResult = Reply
+            ElseIf open.Modal AndAlso Dialog IsNot Nothing Then
+                Dim handler As Action(Of Form) = Dialog
+                Dialog = Nothing
+                host.BeginInvoke(Sub() handler(open))
+            End If
+        Next
+    End Sub
+End Module
