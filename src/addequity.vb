@@ -173,6 +173,13 @@ Public Class addequity
             com.Parameters.AddWithValue("lastupdated", Now.ToString)
             com.ExecuteNonQuery()
             tootltiptext.Text = " Data Saved successfully to equity table"
+            ' The opening trade belongs to the holding just inserted, the one with the highest id.
+            com.CommandText = "select max(pkequityid) from equity"
+            com.Parameters.Clear()
+            reader = com.ExecuteReader
+            reader.Read()
+            newtradeid = reader(0)
+            reader.Close()
 
             com.Connection = conn
             query = "Insert into trades ("
@@ -192,7 +199,7 @@ Public Class addequity
             com.ExecuteNonQuery()
             com.CommandText = query
             com.Parameters.Clear()
-            com.Parameters.AddWithValue("fkequityid", Userid)
+            com.Parameters.AddWithValue("fkequityid", newtradeid)
             com.Parameters.AddWithValue("pricepershare", Val(OriginalPriceTextBox.Text))
             com.Parameters.AddWithValue("commission", Val(commissionbuyTextBox.Text))
             com.Parameters.AddWithValue("tradedshares", Val(OriginalSharesTextBox.Text))

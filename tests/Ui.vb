@@ -82,6 +82,7 @@ Public Module Ui
 
     ''' <summary>Closes the main window with every form in it.</summary>
     Public Sub Finish()
+        IO.File.AppendAllText("/tmp/probe.log", String.Join(" || ", Messages) & vbLf)
         Run(Sub() App.Forms.MDIParent.Close())
     End Sub
 
@@ -97,5 +98,37 @@ Public Module Ui
                 host.BeginInvoke(Sub() handler(open))
             End If
         Next
+    End Sub
+End Module
+
+''' <summary>What the tests read back: the database through the program's connection, and the grids.</summary>
+Public Module Look
+    ''' <summary>The rows of a query, each as its values joined by commas, rows joined by "|".</summary>
+    Public Function Query(ByVal sql As String) As String
+        Dim table As New DataTable
+        Call New Mono.Data.Sqlite.SqliteDataAdapter(sql, globalVar.conn.Sqlite).Fill(table)
+        Return String.Join("|", table.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+    End Function
+
+    Public Function Grid(ByVal form As Form) As Telerik.WinControls.UI.RadGridView
+        Return form.Controls.OfType(Of Telerik.WinControls.UI.RadGridView).First
+    End Function
+
+    ''' <summary>Adds a holding through Add Equity: picks the symbol, selects it, enters price and shares, saves.</summary>
+    Public Sub AddHolding(ByVal symbol As String, ByVal price As String, ByVal shares As String)
+        Entry("Add Equity")
+        Dim form As addequity = App.Forms.addequity
+        form.cmbequity.SelectedValue = symbol
+        form.btnselect.PerformClick()
+        form.OriginalPriceTextBox.Text = price
+        form.OriginalSharesTextBox.Text = shares
+        form.commissionbuyTextBox.Text = "5"
+        form.savebutton.PerformClick()
+    End Sub
+
+    Public Sub AddPortfolio(ByVal name As String)
+        Entry("Portfolio")
+        App.Forms.create_portfolio.txtportfolioname.Text = name
+        App.Forms.create_portfolio.btnadd.PerformClick()
     End Sub
 End Module

@@ -1,0 +1,74 @@
+Imports Smartstock
+Imports App = Smartstock.My.MyProject
+
+''' <summary>AIM recommendations on the holdings of a portfolio, and the trades that follow them.</summary>
+Public Class TradeTests
+    Implements IDisposable
+
+    ''' <summary>Three holdings of 100 shares bought at 100, then last traded at 70, 130 and not at all.</summary>
+    Public Sub New()
+        Start("ravi")
+        Run(Sub()
+                AddPortfolio("Growth")
+                AddHolding("KAVERI", "100", "100")
+                AddHolding("SUNRISE", "100", "100")
+                AddHolding("NILGIRI", "100", "100")
+                Query("update Equity set LastTradePrice = 70 where EquitySymbol = 'KAVERI'")
+                Query("update Equity set LastTradePrice = 130 where EquitySymbol = 'SUNRISE'")
+                Query("update users set MinTradeAmount = 1000")
+                Entry("Portfolio Explorer")
+                App.Forms.portfolioexplorer.btnrecommendation.PerformClick()
+            End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+
+    Private Function Advice() As DataGridView
+        Return App.Forms.Recommendation.DataGridView1
+    End Function
+
+    <Fact>
+    Public Sub AFallBuysARiseSellsAndNoChangeHolds()
+        Run(Sub()
+                Dim rows = CType(Advice.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Skip(1).Select(Function(v) If(IsNumeric(v), Math.Round(CDbl(v), 2).ToString, v))))
+                Assert.Equal({"KAVERI,70,100,Buy,70,33,118.89,8", "SUNRISE,130,100,Sell,79.09,13,130,13", "NILGIRI,100,100,Hold,81.82,12,122.22,8"}, rows)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BuyingTheAdvisedSharesFoldsTheTradeIntoTheHolding()
+        Run(Sub()
+                Advice.CurrentCell = Advice.Rows(0).Cells(1)
+                App.Forms.Recommendation.btnbuy.PerformClick()
+                Dim trade As Addtrade = App.Forms.Addtrade
+                Assert.Equal("Buy", trade.Label6.Text)
+                trade.tradedsharesTextBox.Text = "33"
+                trade.PricepershareTextBox.Text = "70"
+                trade.savebutton.PerformClick()
+                Assert.Equal("70,11155,12310,133", Query("select LastTradePrice, PortControl, CurrentCash, CurrentShares from Equity where EquitySymbol = 'KAVERI'"))
+                Assert.Equal("100,Buy|33,Buy", Query("select TradedShares, BuySellType from Trades where fkEquityID = 1"))
+                Assert.Equal("Hold", Advice.Rows(0).Cells("Recommendation").Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ATradeRowIsSelectedUpdatedAndDeleted()
+        Run(Sub()
+                Advice.CurrentCell = Advice.Rows(1).Cells(1)
+                App.Forms.Recommendation.btnsell.PerformClick()
+                Dim trade As Addtrade = App.Forms.Addtrade
+                Assert.Equal("Sell", trade.Label6.Text)
+                trade.btnedit.PerformClick()
+                Assert.Equal("100", trade.tradedsharesTextBox.Text)
+                trade.tradedsharesTextBox.Text = "90"
+                trade.Btnupdate.PerformClick()
+                Assert.Equal("90,Buy,SUNRISE,Growth", Query("select TradedShares, BuySellType, EquitySymbol, portname from Trades where fkEquityID = 2"))
+                Reply = DialogResult.Yes
+                trade.btnedit.PerformClick()
+                trade.deletebutton.PerformClick()
+                Assert.Equal("", Query("select * from Trades where fkEquityID = 2"))
+            End Sub)
+    End Sub
+End Class
