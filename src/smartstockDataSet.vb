@@ -8,7 +8,7 @@ Partial Public Class smartstockDataSet
     Inherits DataSet
 
     Public Sub New()
-        For Each table As String In {"users:pkuserid,Password,LoginID,FirstName,LastName,MinTradeAmount,BrokerFee,BeginningCash,BaseCashPercent", _
+        For Each table As String In {"users:Password,pkuserid,LoginID,FirstName,LastName,MinTradeAmount,BrokerFee,BeginningCash,BaseCashPercent", _
             "Portfolio:pkPortfolioID,fkUserID,PortfolioName,PortStartDate", _
             "Equity:pkEquityID,fkPortfolioID,fkUserID,EquitySymbol,OriginalPrice,OriginalShares,OriginalCash,CurrentQuotePrice,LastTradePrice,CurrentCash,CurrentShares,Commission,BuyResistance,SellResistance,PortControl,EquityStartDate,LastUpdated", _
             "Trades:pkTradeID,fkEquityID,TradedShares,PricePerShare,Commission,BuySellType,TradeDate,EquitySymbol,portname", _

@@ -36,6 +36,8 @@ Public Class stockdatabase
     End Sub
 
     Private Sub StateChange()
+        ' Save is for a new or edited row only.
+        Save_button.Enabled = State <> StateEnum.StateIdle
         Select Case State
 
             Case StateEnum.StateIdle
@@ -148,6 +150,7 @@ Public Class stockdatabase
                     ' added after all SET values.
                     com.Parameters.AddWithValue("@where_yahoonse", YahoonseTextBox.Text)
                     cmdSql = Sql & cmdSql
+                    com.Connection = conn
                     com.CommandText = cmdSql
                     com.ExecuteNonQuery()
                     MsgBox("Record has been updated", MsgBoxStyle.Information)

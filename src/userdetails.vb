@@ -89,6 +89,10 @@ Public Class userdetails
             Dim ctrl As Control
             For Each ctrl In Me.Controls
                 ctrl.DataBindings.Clear()
+                ' The bound boxes sit inside the group boxes.
+                For Each child As Control In ctrl.Controls
+                    child.DataBindings.Clear()
+                Next
             Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
@@ -229,11 +233,12 @@ Public Class userdetails
 
 
             Me.BindingContext(dst.Tables("users")).Position = Me.DataGridView1.CurrentRow.Index
-            For Each c In Me.Controls
+            For Each c In GroupBox1.Controls
                 If TypeOf c Is TextBox Then
                     c.DataBindings.Add("text", dst.Tables("users"), c.Name.Replace("TextBox", ""))
                 End If
             Next
+            RemoveDataBindings()
 
             MyDialogResult = MsgBox("Are you Sure You want to Delete " & LoginIDTextBox.Text, MsgBoxStyle.YesNo, "Confirmation")
             If MyDialogResult = Windows.Forms.DialogResult.Yes Then

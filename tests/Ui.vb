@@ -23,6 +23,7 @@ Public Module Ui
                                          host.Handle.ToInt32()
                                          Dim answer As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
                                          AddHandler answer.Tick, AddressOf Answer_Tick
+                                         AddHandler Application.ThreadException, Sub(s, e) Messages.Add("unhandled: " & e.Exception.ToString)
                                          ready.Set()
                                          Application.Run()
                                      End Sub)
@@ -82,8 +83,13 @@ Public Module Ui
 
     ''' <summary>Closes the main window with every form in it.</summary>
     Public Sub Finish()
-        IO.File.AppendAllText("/tmp/probe.log", String.Join(" || ", Messages) & vbLf)
-        Run(Sub() App.Forms.MDIParent.Close())
+        Run(Sub()
+                Dim main As MDIParent = App.Forms.MDIParent
+                main.Close()
+                Dim closed As Boolean = main.IsDisposed
+                If Not closed Then main.Dispose()
+                Assert.True(closed, "The main window and its forms did not close.")
+            End Sub)
     End Sub
 
     Private Sub Answer_Tick(ByVal sender As Object, ByVal e As EventArgs)
