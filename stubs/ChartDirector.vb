@@ -143,7 +143,7 @@ Namespace Global.ChartDirector
         Protected ReadOnly Width, Height As Integer
         Protected Title As String = ""
         Protected ReadOnly Layers As New List(Of Layer)
-        Private ReadOnly spots As New List(Of String)
+        Private ReadOnly spots As New List(Of Func(Of String, String))
 
         Protected Sub New(ByVal width As Integer, ByVal height As Integer)
             Me.Width = width
@@ -159,10 +159,10 @@ Namespace Global.ChartDirector
             Return &HFFFFFF
         End Function
 
-        ''' <summary>Remembers a drawn point for the image map, its template filled with the point's values.</summary>
+        ''' <summary>Remembers a drawn point for the image map: its layer's template, or else the map's, filled with its values.</summary>
         Protected Sub AddSpot(ByVal template As String, ByVal area As Rectangle, ByVal value As Double, ByVal label As String, ByVal name As String, Optional ByVal percent As Double = 0)
-            Dim attr As String = template.Replace("{value}", value.ToString("0.##")).Replace("{label}", label).Replace("{dataSetName}", name).Replace("{percent}", percent.ToString("0.#"))
-            spots.Add(String.Format("<area shape=""rect"" coords=""{0},{1},{2},{3}"" {4}>", area.Left, area.Top, area.Right, area.Bottom, attr))
+            spots.Add(Function(extraAttr) String.Format("<area shape=""rect"" coords=""{0},{1},{2},{3}"" {4}>", area.Left, area.Top, area.Right, area.Bottom, _
+                If(String.IsNullOrEmpty(template), extraAttr, template).Replace("{value}", value.ToString("0.##")).Replace("{label}", label).Replace("{dataSetName}", name).Replace("{percent}", percent.ToString("0.#"))))
         End Sub
 
         Protected MustOverride Sub Draw(ByVal g As Graphics)
@@ -182,7 +182,7 @@ Namespace Global.ChartDirector
         End Function
 
         Public Function getHTMLImageMap(ByVal url As String, Optional ByVal queryFormat As String = "", Optional ByVal extraAttr As String = "") As String
-            Return String.Join(vbCrLf, spots)
+            Return String.Join(vbCrLf, spots.Select(Function(spot) spot(extraAttr)))
         End Function
     End Class
 
@@ -339,7 +339,7 @@ Namespace Global.ChartDirector
                 Dim at As New Point(CInt(center.X + Math.Cos(middle) * radius * 1.15), CInt(center.Y + Math.Sin(middle) * radius * 1.15))
                 Dim text As String = String.Format("{0} ({1:0.#}%)", labels(i), data(i) / total * 100)
                 g.DrawString(text, SystemFonts.DefaultFont, Brushes.Black, at, New StringFormat With {.Alignment = StringAlignment.Center})
-                AddSpot(Layers.Select(Function(l) l.MapTemplate).FirstOrDefault, New Rectangle(at.X - 20, at.Y - 8, 40, 16), data(i), labels(i), "", data(i) / total * 100)
+                AddSpot("", New Rectangle(at.X - 20, at.Y - 8, 40, 16), data(i), labels(i), "", data(i) / total * 100)
                 angle += sweep
             Next
         End Sub

@@ -1,5 +1,6 @@
 Imports Smartstock
 Imports App = Smartstock.My.MyProject
+Imports System.Text.RegularExpressions
 
 ''' <summary>AIM recommendations on the holdings of a portfolio, and the trades that follow them.</summary>
 Public Class TradeTests
@@ -35,6 +36,17 @@ Public Class TradeTests
                 Dim rows = CType(Advice.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Skip(1).Select(Function(v) If(IsNumeric(v), Math.Round(CDbl(v), 2).ToString, v))))
                 Assert.Equal({"KAVERI,70,100,Buy,70,33,118.89,8", "SUNRISE,130,100,Sell,79.09,13,130,13", "NILGIRI,100,100,Hold,81.82,12,122.22,8"}, rows)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheExplorerChartsTheHoldingsOfTheChosenPortfolio()
+        Run(Sub()
+                App.Forms.portfolioexplorer.btnchart.PerformClick()
+                Assert.Equal(3, Regex.Matches(App.Forms.Portfoliochart.chartpie.ImageMap, "<area").Count)
+                Assert.Contains("title='KAVERI: Rs. 10000K (33.3%)'", App.Forms.Portfoliochart.chartpie.ImageMap)
+                Assert.NotNull(App.Forms.Portfoliochart.chartpie.Image)
+            End Sub)
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
