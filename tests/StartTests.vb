@@ -30,4 +30,17 @@ Public Class StartTests
         Run(Sub() Assert.False(App.Forms.MDIParent.RadPanelBar1.Enabled))
         Assert.StartsWith(caption, Messages(0))
     End Sub
+
+    <Fact>
+    Public Sub ExitFromTheSignInEndsTheProgram()
+        Finish()
+        Run(Sub()
+                Dialog = Sub(login) CType(login, LoginForm1).Cancel.PerformClick()
+                Dim main As MDIParent = App.Forms.MDIParent
+                main.Show()
+                Pump()
+                Assert.True(main.IsDisposed)
+            End Sub)
+        Start("ravi")
+    End Sub
 End Class

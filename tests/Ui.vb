@@ -15,10 +15,11 @@ Public Module Ui
     Public Reply As DialogResult = DialogResult.OK
     Public Dialog As Action(Of Form)
     Private host As Form
+    Private loopThread As Thread
 
     Private Sub StartLoop()
         Dim ready As New ManualResetEvent(False)
-        Dim loopThread As New Thread(Sub()
+        loopThread = New Thread(Sub()
                                          host = New Form
                                          host.Handle.ToInt32()
                                          Dim answer As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
@@ -34,7 +35,7 @@ Public Module Ui
     End Sub
 
     Public Sub Run(ByVal steps As Action)
-        If host Is Nothing Then StartLoop()
+        If loopThread Is Nothing OrElse Not loopThread.IsAlive Then StartLoop()
         Dim failure As ExceptionDispatchInfo = Nothing
         host.Invoke(Sub()
                         Try
