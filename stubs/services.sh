@@ -4,7 +4,7 @@
 # stubs/data on 127.0.0.1:8088).
 set -e
 cd "$(dirname "$0")"
-mysqladmin ping --silent 2>/dev/null || service mariadb start >/dev/null
+mysqladmin ping --silent >/dev/null 2>&1 || service mariadb start >/dev/null
 mysql < forum.sql
 if ! curl -s -o /dev/null http://127.0.0.1:8088/; then
   dotnet build -v q webserver >/dev/null
