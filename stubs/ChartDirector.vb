@@ -165,6 +165,11 @@ Namespace Global.ChartDirector
                 If(String.IsNullOrEmpty(template), extraAttr, template).Replace("{value}", value.ToString("0.##")).Replace("{label}", label).Replace("{dataSetName}", name).Replace("{percent}", percent.ToString("0.#"))))
         End Sub
 
+        Protected Function AddLayer(Of T As Layer)(ByVal layer As T) As T
+            Layers.Add(layer)
+            Return layer
+        End Function
+
         Protected MustOverride Sub Draw(ByVal g As Graphics)
 
         Public Function makeImage() As Image
@@ -213,21 +218,15 @@ Namespace Global.ChartDirector
         End Function
 
         Public Function addLineLayer(ByVal data() As Double, Optional ByVal color As Integer = -1, Optional ByVal name As String = "") As LineLayer
-            Dim layer As New LineLayer(data, color, name)
-            Layers.Add(layer)
-            Return layer
+            Return AddLayer(New LineLayer(data, color, name))
         End Function
 
         Public Function addBarLayer(ByVal data() As Double, Optional ByVal color As Integer = -1, Optional ByVal name As String = "") As BarLayer
-            Dim layer As New BarLayer(data, color, name)
-            Layers.Add(layer)
-            Return layer
+            Return AddLayer(New BarLayer(data, color, name))
         End Function
 
         Public Function addAreaLayer(ByVal data() As Double, Optional ByVal color As Integer = -1, Optional ByVal name As String = "") As AreaLayer
-            Dim layer As New AreaLayer(data, color, name)
-            Layers.Add(layer)
-            Return layer
+            Return AddLayer(New AreaLayer(data, color, name))
         End Function
 
         ''' <summary>Each layer is scaled to its own axis: the range of the values on that axis, with zero.</summary>
@@ -378,9 +377,7 @@ Namespace Global.ChartDirector
         End Function
 
         Public Function addAreaLayer(ByVal data() As Double, Optional ByVal color As Integer = -1, Optional ByVal name As String = "") As AreaLayer
-            Dim layer As New AreaLayer(data, color, name)
-            Layers.Add(layer)
-            Return layer
+            Return AddLayer(New AreaLayer(data, color, name))
         End Function
 
         ''' <summary>Each area layer is a polygon: point i at angle i / count x 360, at value / largest x radius.</summary>
