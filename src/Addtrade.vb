@@ -221,9 +221,10 @@ Public Class Addtrade
 
     End Sub
     ''' <summary>
-    ''' Folds the saved trade into its Equity row for Tradedshare and Cportid. Cash and shares grow
-    ''' by the entered figures for both sides, and commission is always added. Example: 50 shares at
-    ''' 10 on a buy with currentcash 1000 and portcontrol 2000 gives cash 1500 and portcontrol 2250.
+    ''' Folds the saved trade into its Equity row for Tradedshare and Cportid. A buy adds the shares
+    ''' and spends their value from cash, a sell takes the shares off and brings their value into
+    ''' cash, and commission is always added. Example: 50 shares at 10 on a buy with currentcash 1000
+    ''' and portcontrol 2000 gives cash 500 and portcontrol 2250.
     ''' </summary>
     Private Sub updateequity()
         Dim commission As Single
@@ -246,18 +247,18 @@ Public Class Addtrade
             reader.Read()
             If reader.HasRows Then
 
-                lastcash = reader.Item("currentcash") + (Val(PricepershareTextBox.Text) * Val(tradedsharesTextBox.Text))
-                share = reader.Item("currentshares") + Val(tradedsharesTextBox.Text)
-
-
                 ' The side here comes from TMethod, while the inserted BuySellType comes from
                 ' Label6.
                 If TMethod = "Buy" Then
+                    lastcash = reader.Item("currentcash") - (Val(PricepershareTextBox.Text) * Val(tradedsharesTextBox.Text))
+                    share = reader.Item("currentshares") + Val(tradedsharesTextBox.Text)
                     ' A buy adds half the trade value to portcontrol. A sell leaves it unchanged.
                     equity = reader.Item("portcontrol") + ((Val(PricepershareTextBox.Text) * Val(tradedsharesTextBox.Text)) / 2)
 
                     commission = reader.Item("commission") + commissionTextBox.Text
                 Else
+                    lastcash = reader.Item("currentcash") + (Val(PricepershareTextBox.Text) * Val(tradedsharesTextBox.Text))
+                    share = reader.Item("currentshares") - Val(tradedsharesTextBox.Text)
                     equity = reader.Item("portcontrol")
 
                     commission = reader.Item("commission") + commissionTextBox.Text

@@ -246,7 +246,7 @@ Public Class TechnicalRecommendation
             buyf = True
             sellf = False
             For i = 0 To UBound(stockclose)
-                If resultout1(i) < resultout2(i) And buyf = True Then 'buy data show
+                If resultout1(i) > resultout2(i) And buyf = True Then 'buy data show
                     buydata()
                 End If
                 If resultout1(i) < resultout2(i) And sellf = True Then

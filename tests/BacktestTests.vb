@@ -73,7 +73,7 @@ Public Class BacktestTests
     <Theory>
     <InlineData("ROC", "100,100,104,100,100,100,100,100,100,100,110,100,90,100", "buy@100=0;Sell@104=400")>
     <InlineData("MACD", "rise35,1", "buy@100=0;Sell@102=200")>
-    <InlineData("CCI", "100,100,100,100,100,100,100,100,100,100,100,100,100,90,120", "buy@100=0;Sell@100=0")>
+    <InlineData("CCI", "100,100,100,100,100,100,100,100,100,100,100,100,100,90,120", "buy@100=0")>
     <InlineData("Stoch", "100,105,110,90,100", "buy@100=0;Sell@105=500")>
     <InlineData("RSI", "rise16", "buy@102=0")>
     <InlineData("Moving Average", "rise52", "buy@103=0")>

@@ -49,19 +49,22 @@ Public Class TradeTests
         Assert.Empty(Messages)
     End Sub
 
-    <Fact>
-    Public Sub BuyingTheAdvisedSharesFoldsTheTradeIntoTheHolding()
+    ''' <summary>A buy adds shares and spends cash; a sell takes shares off and brings cash in.</summary>
+    <Theory>
+    <InlineData(0, "Buy", "33", "70", "70,11155,7690,133")>
+    <InlineData(1, "Sell", "13", "130", "130,10000,11690,87")>
+    Public Sub TheAdvisedTradeFoldsIntoTheHolding(ByVal row As Integer, ByVal side As String, ByVal shares As String, ByVal price As String, ByVal holding As String)
         Run(Sub()
-                Advice.CurrentCell = Advice.Rows(0).Cells(1)
-                App.Forms.Recommendation.btnbuy.PerformClick()
+                Advice.CurrentCell = Advice.Rows(row).Cells(1)
+                If side = "Buy" Then App.Forms.Recommendation.btnbuy.PerformClick() Else App.Forms.Recommendation.btnsell.PerformClick()
                 Dim trade As Addtrade = App.Forms.Addtrade
-                Assert.Equal("Buy", trade.Label6.Text)
-                trade.tradedsharesTextBox.Text = "33"
-                trade.PricepershareTextBox.Text = "70"
+                Assert.Equal(side, trade.Label6.Text)
+                trade.tradedsharesTextBox.Text = shares
+                trade.PricepershareTextBox.Text = price
                 trade.savebutton.PerformClick()
-                Assert.Equal("70,11155,12310,133", Query("select LastTradePrice, PortControl, CurrentCash, CurrentShares from Equity where EquitySymbol = 'KAVERI'"))
-                Assert.Equal("100,Buy|33,Buy", Query("select TradedShares, BuySellType from Trades where fkEquityID = 1"))
-                Assert.Equal("Hold", Advice.Rows(0).Cells("Recommendation").Value)
+                Assert.Equal(holding, Query("select LastTradePrice, PortControl, CurrentCash, CurrentShares from Equity where pkEquityID = " & row + 1))
+                Assert.Equal("100,Buy|" & shares & "," & side, Query("select TradedShares, BuySellType from Trades where fkEquityID = " & row + 1))
+                Assert.Equal("Hold", Advice.Rows(row).Cells("Recommendation").Value)
             End Sub)
     End Sub
 
