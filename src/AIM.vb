@@ -125,13 +125,18 @@ Public Class AIM
             Else
                 ' When no sale is due, the trigger is the per-share level raised to 100/90 of it
                 ' and rounded by Format to two decimals. The quantity is what 1000 buys at that
-                ' price.
+                ' price. A holding with no shares has no level and leaves no sell pending.
                 Dim targetsellprice As Single = (_AIMPort + _SellSafe) / _StockQty
-                targetsellprice = Format(targetsellprice * 100 / 90, "###.##")
-                _Nextsellprice = Format(targetsellprice, "###.##")
-                ' The formatted text converts back to Integer with rounding: 1000 / 9.44 gives
-                ' "105.93", stored as 106.
-                _NextQtySell = Format(1000 / targetsellprice, "####.##")
+                If _StockQty > 0 Then
+                    targetsellprice = Format(targetsellprice * 100 / 90, "###.##")
+                    _Nextsellprice = Format(targetsellprice, "###.##")
+                    ' The formatted text converts back to Integer with rounding: 1000 / 9.44 gives
+                    ' "105.93", stored as 106.
+                    _NextQtySell = Format(1000 / targetsellprice, "####.##")
+                Else
+                    _Nextsellprice = 0
+                    _NextQtySell = 0
+                End If
             End If
         End Set
     End Property
@@ -156,9 +161,9 @@ Public Class AIM
 
             Else
                 ' When no buy is due, the trigger is the per-share level cut to 100/110 of it. A
-                ' non-positive level leaves no buy pending.
+                ' non-positive level, or a holding with no shares, leaves no buy pending.
                 Dim targetbuyprice As Single = (_AIMPort - _Buysafe) / _StockQty
-                If targetbuyprice > 0 Then
+                If targetbuyprice > 0 AndAlso _StockQty > 0 Then
                     targetbuyprice = Format(targetbuyprice * 100 / 110, "###.##")
                     _Nextbuyprice = Format(targetbuyprice, "###.##")
                     _NextQtyBuy = Format(1000 / targetbuyprice, "####.##")

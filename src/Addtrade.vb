@@ -119,9 +119,10 @@ Public Class Addtrade
     ''' <summary>
     ''' Commission is shares times price times brokerfee, negated for anything other than "Buy".
     ''' Example: 100 shares at 12.5 with brokerfee 0.01 gives 12.5, or -12.5 as a sell. Val returns
-    ''' 0 for non-numeric text, so empty fields give 0.
+    ''' 0 for non-numeric text, so empty fields give 0. It is worked out again whenever the shares or
+    ''' the price change.
     ''' </summary>
-    Private Sub Addnew()
+    Private Sub Addnew() Handles tradedsharesTextBox.TextChanged, PricepershareTextBox.TextChanged
         Try
 
             If Label6.Text = "Buy" Then
@@ -156,10 +157,9 @@ Public Class Addtrade
             com.Parameters.AddWithValue("@Equitysymbol", Tradedshare)
             com.Parameters.AddWithValue("@portname", Portname)
             com.Parameters.AddWithValue("@TradeDate", Format(TradeDateDateTimePicker.Value, "yyy-MM-dd"))
-            ' The key comes from the grid's current row, column 0 (pkTradeID), not from
-            ' pktradeidTextBox. The row selected at click time is the one updated. With no current
-            ' row this throws into the catch below.
-            com.Parameters.AddWithValue("@pktradeID", dataGridView1.CurrentRow.Cells(0).Value)
+            ' The key is the trade loaded by Select Row, kept in pktradeidTextBox, whichever grid
+            ' row is current now.
+            com.Parameters.AddWithValue("@pktradeID", pktradeidTextBox.Text)
             ' Only the Trades row changes here. The Equity figures that updateequity maintains are
             ' not recomputed on update.
             com.ExecuteNonQuery()
@@ -287,6 +287,7 @@ Public Class Addtrade
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
 
             Call globalVar.uploaderror(ex.Message, ex.StackTrace())
+            If reader IsNot Nothing AndAlso reader.IsClosed = False Then reader.Close()
 
         End Try
     End Sub

@@ -29,8 +29,10 @@ Public Class Backtesting
             ' The symbol table is shared and filled only once. Later openings of this form just
             ' rebind the rows already loaded.
             If globalVar.stocksymbol.Rows.Count = 0 Then
-                globalVar.stocksymbol.Columns.Add("name", Type.GetType("System.String"))
-                globalVar.stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                If globalVar.stocksymbol.Columns.Count = 0 Then
+                    globalVar.stocksymbol.Columns.Add("name", Type.GetType("System.String"))
+                    globalVar.stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                End If
                 ' The symbol file must sit beside the executable. If it is absent, the exception
                 ' is shown and reported, and the combo is left unbound.
                 Dim startbackfname As String = My.Application.Info.DirectoryPath & "\EQUITY_L.csv"

@@ -30,8 +30,10 @@ Public Class Download
             ' Later openings rebind the rows already loaded instead of adding the same symbols
             ' again.
             If stocksymbol.Rows.Count = 0 Then
-                stocksymbol.Columns.Add("name", Type.GetType("System.String"))
-                stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                If stocksymbol.Columns.Count = 0 Then
+                    stocksymbol.Columns.Add("name", Type.GetType("System.String"))
+                    stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                End If
                 Dim errorlog As String
                 ' The CSV must sit beside the executable. If it is missing, the parser throws and
                 ' the Catch below reports the error.

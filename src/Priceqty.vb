@@ -65,7 +65,7 @@ Public Class Priceqty
             ' Set the starting date of the date series as the start date of the price series
             minDate = timeStamps(0)
             'Set the range of the x-axis as the duration of the price series
-            dateRange = timeStamps(timeStamps.Length - 1).Subtract(minDate).Days
+            dateRange = timeStamps(timeStamps.Length - 1).Subtract(minDate).TotalSeconds
 
             ' Set the zoom in limit
             chartpie.ZoomInWidthLimit = minDuration / dateRange

@@ -99,37 +99,49 @@ Public Class TechnicalRecommendation
             profit = 0
             buyprice = 0
             ' TA-Lib writes its output from index 0, starting at the first bar with enough
-            ' history, so the trailing lookback entries stay zero. The 0 and ji - 1 after each
-            ' period are the begin-index and element-count outputs, which are not read back.
+            ' history (begidx), nbelement values in all. onbars moves each output read below onto
+            ' its bars.
             ReDim resultout1(ji - 1)
             ReDim resultout2(ji - 1)
             ReDim resultout3(ji - 1)
+            Dim begidx, nbelement As Integer
 
             Select Case cmbindicator.Text
                 Case "MACD"
                     ' TA-Lib fills three MACD outputs: the MACD line, the signal line and the
                     ' histogram. runmacd reads only the MACD line.
-                    Core.Macd(0, ji - 1, stockclose, CInt(My.Settings.MACDlen1), CInt(My.Settings.MACDlen2), CInt(My.Settings.MACDlen3), 0, ji - 1, resultout1, resultout2, resultout3)
+                    Core.Macd(0, ji - 1, stockclose, CInt(My.Settings.MACDlen1), CInt(My.Settings.MACDlen2), CInt(My.Settings.MACDlen3), begidx, nbelement, resultout1, resultout2, resultout3)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
                     runmacd()
                 Case "CCI"
-                    Core.Cci(0, ji - 1, stockhigh, stocklow, stockclose, CInt(My.Settings.ccilen), 0, ji - 1, resultout1)
+                    Core.Cci(0, ji - 1, stockhigh, stocklow, stockclose, CInt(My.Settings.ccilen), begidx, nbelement, resultout1)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
                     runcci()
                 Case "ROC"
-                    Core.Roc(0, ji - 1, stockclose, CInt(My.Settings.ROClen), 0, ji - 1, resultout1)
+                    Core.Roc(0, ji - 1, stockclose, CInt(My.Settings.ROClen), begidx, nbelement, resultout1)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
                     runroc()
                 Case "RSI"
-                    Core.Rsi(0, ji - 1, stockclose, CInt(My.Settings.rsilen), 0, ji - 1, resultout1)
+                    Core.Rsi(0, ji - 1, stockclose, CInt(My.Settings.rsilen), begidx, nbelement, resultout1)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
                     runrsi()
                 Case "Stoch"
-                    Core.Cci(0, ji - 1, stockhigh, stocklow, stockclose, CInt(My.Settings.stochslow), 0, ji - 1, resultout1)
+                    ' %K over the usual 14 bars, slowed over stochslow bars, and its %D signal line.
+                    Core.Stoch(0, ji - 1, stockhigh, stocklow, stockclose, 14, CInt(My.Settings.stochslow), TicTacTec.TA.Library.Core.MAType.Sma, CInt(My.Settings.stochslow), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1, resultout2)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
+                    resultout2 = onbars(resultout2, begidx, nbelement)
                     runstoch()
                 Case "Moving Average"
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Sma, 0, ji - 1, resultout1)
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Sma, 0, ji - 1, resultout2)
+                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
+                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout2)
+                    resultout2 = onbars(resultout2, begidx, nbelement)
                     runmovavg()
                 Case "Exponential MA"
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Ema, 0, ji - 1, resultout1)
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Ema, 0, ji - 1, resultout2)
+                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout1)
+                    resultout1 = onbars(resultout1, begidx, nbelement)
+                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout2)
+                    resultout2 = onbars(resultout2, begidx, nbelement)
                     runexpmov()
                 ' With no indicator chosen, the grid is left as it was.
                 Case Else
@@ -153,6 +165,18 @@ Public Class TechnicalRecommendation
             uploaderror(ex.Message, ex.StackTrace)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' An indicator output as TA-Lib gives it, moved so that index i is bar i. The bars without a
+    ''' value are NaN, which no buy or sell test passes.
+    ''' </summary>
+    Private Function onbars(ByVal result() As Double, ByVal begidx As Integer, ByVal nbelement As Integer) As Double()
+        Dim bars(result.Length - 1) As Double
+        For k As Integer = 0 To bars.Length - 1
+            bars(k) = If(k >= begidx AndAlso k < begidx + nbelement, result(k - begidx), Double.NaN)
+        Next
+        Return bars
+    End Function
 
     ''' <summary>
     ''' Buys at the close of bar i, the class field set by the calling loop. The flags then flip so
@@ -281,6 +305,9 @@ Public Class TechnicalRecommendation
             uploaderror(ex.Message, ex.StackTrace)
         End Try
     End Sub
+    ''' <summary>
+    ''' Buys below 5 and sells above 95.
+    ''' </summary>
     Private Sub runrsi()
         Try
             j = 0
@@ -290,7 +317,7 @@ Public Class TechnicalRecommendation
                 If resultout1(i) < 5 And buyf = True Then 'buy data show
                     buydata()
                 End If
-                If resultout1(i) < 0 And sellf = True Then
+                If resultout1(i) > 95 And sellf = True Then
                     selldata()
                 End If
             Next
@@ -300,16 +327,19 @@ Public Class TechnicalRecommendation
             uploaderror(ex.Message, ex.StackTrace)
         End Try
     End Sub
+    ''' <summary>
+    ''' Buys when %K rises above %D and sells when it falls below.
+    ''' </summary>
     Private Sub runstoch()
         Try
             buyf = True
             sellf = False
             j = 0
             For i = 0 To UBound(stockclose)
-                If resultout1(i) > 5 And buyf = True Then 'buy data show
+                If resultout1(i) > resultout2(i) And buyf = True Then 'buy data show
                     buydata()
                 End If
-                If resultout1(i) < 0 And sellf = True Then
+                If resultout1(i) < resultout2(i) And sellf = True Then
                     selldata()
                 End If
             Next
@@ -345,8 +375,10 @@ Public Class TechnicalRecommendation
     ''' </summary>
     Private Sub TechnicalRecommendation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If stocksymbol.Rows.Count = 0 Then
-            stocksymbol.Columns.Add("name", Type.GetType("System.String"))
-            stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+            If stocksymbol.Columns.Count = 0 Then
+                stocksymbol.Columns.Add("name", Type.GetType("System.String"))
+                stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+            End If
             Dim Filename As String = My.Application.Info.DirectoryPath & "\EQUITY_L.csv"
             Dim currentRow As String()
             Dim Delimiters As String = ","

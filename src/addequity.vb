@@ -49,8 +49,10 @@ Public Class addequity
             ' stocksymbol is filled from the CSV only once. Later openings of the form reuse the
             ' rows already loaded.
             If stocksymbol.Rows.Count = 0 Then
-                stocksymbol.Columns.Add("name", Type.GetType("System.String"))
-                stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                If stocksymbol.Columns.Count = 0 Then
+                    stocksymbol.Columns.Add("name", Type.GetType("System.String"))
+                    stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
+                End If
                 Dim path As String = My.Application.Info.DirectoryPath & "\EQUITY_L.csv"
                 Dim delimeter As String = ","
                 Dim newRow As DataRow
@@ -168,8 +170,8 @@ Public Class addequity
             com.Parameters.AddWithValue("BuyResistance", Val(BuyResistanceTextBox.Text))
             com.Parameters.AddWithValue("SellResistance", Val(SellResistanceTextBox.Text))
             com.Parameters.AddWithValue("portcontrol", cashflow)
-            ' The start date is stored as the moment of saving, not the value in the date picker.
-            com.Parameters.AddWithValue("equitystartdate", Now.ToString)
+            ' The start date is the purchase date chosen in the date picker, as btnupdate stores it.
+            com.Parameters.AddWithValue("equitystartdate", Format(EquityStartDateDateTimePicker.Value, "yyy-MM-dd"))
             com.Parameters.AddWithValue("lastupdated", Now.ToString)
             com.ExecuteNonQuery()
             tootltiptext.Text = " Data Saved successfully to equity table"
@@ -189,13 +191,11 @@ Public Class addequity
             query1 = "?,?,?,?,?,'Buy',?,?)"
 
             query += query1
-            ' Any earlier trades for this symbol under the same portfolio name are removed first,
-            ' so only one opening Buy trade is left per symbol and name. The match is on the
-            ' portfolio's display text, not its id.
-            com.CommandText = "delete from trades where equitysymbol=? and portname=?"
+            ' Any earlier trades under the new holding's id are removed first, so its opening Buy
+            ' trade is the only one left.
+            com.CommandText = "delete from trades where fkequityid=?"
             com.Parameters.Clear()
-            com.Parameters.AddWithValue("equitysymbol", If(equitysymbol, ""))
-            com.Parameters.AddWithValue("portname", cmbportid.Text)
+            com.Parameters.AddWithValue("fkequityid", newtradeid)
             com.ExecuteNonQuery()
             com.CommandText = query
             com.Parameters.Clear()
@@ -203,7 +203,7 @@ Public Class addequity
             com.Parameters.AddWithValue("pricepershare", Val(OriginalPriceTextBox.Text))
             com.Parameters.AddWithValue("commission", Val(commissionbuyTextBox.Text))
             com.Parameters.AddWithValue("tradedshares", Val(OriginalSharesTextBox.Text))
-            com.Parameters.AddWithValue("tradedate", Now.ToString)
+            com.Parameters.AddWithValue("tradedate", Format(EquityStartDateDateTimePicker.Value, "yyy-MM-dd"))
             com.Parameters.AddWithValue("equitysymbol", If(equitysymbol, ""))
             com.Parameters.AddWithValue("portname", cmbportid.Text)
             com.ExecuteNonQuery()
@@ -274,18 +274,15 @@ Public Class addequity
                 ' and the error is reported by the catch.
                 com.Parameters.AddWithValue("pkEquityID", DataGridView1.CurrentRow.Cells(0).Value)
                 com.ExecuteNonQuery()
-                ' The trade row is found by the same symbol plus portfolio-name key that
-                ' SaveButton_Click uses.
-                com.CommandText = "update trades set pricepershare=?,commission =?,tradedshares=?,tradedate=?,buyselltype='Buy' where equitysymbol=? and portname=?"
+                ' The trade row is the holding's opening trade, its first one, found by the same
+                ' pkEquityID.
+                com.CommandText = "update trades set pricepershare=?,commission =?,tradedshares=?,tradedate=?,buyselltype='Buy' where pktradeid = (select min(pktradeid) from trades where fkequityid=?)"
                 com.Parameters.Clear()
                 com.Parameters.AddWithValue("pricepershare", Val(OriginalPriceTextBox.Text))
                 com.Parameters.AddWithValue("commission", commissionbuyTextBox.Text)
                 com.Parameters.AddWithValue("tradedshares", OriginalSharesTextBox.Text)
                 com.Parameters.AddWithValue("tradedate", Format(EquityStartDateDateTimePicker.Value, "yyy-MM-dd"))
-                ' This takes the symbol from the combo's current value, not from the equitysymbol
-                ' field captured by btnselect.
-                com.Parameters.AddWithValue("equitysymbol", If(cmbequity.SelectedValue, ""))
-                com.Parameters.AddWithValue("portname", cmbportid.Text)
+                com.Parameters.AddWithValue("fkequityid", DataGridView1.CurrentRow.Cells(0).Value)
                 com.ExecuteNonQuery()
                 tootltiptext.Text = "Record has been updated successfully"
                 loaddata()

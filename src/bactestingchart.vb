@@ -72,9 +72,9 @@ Public Class bactestingchart
                 Dim dateArray As DateTime() = t.getColAsDateTime(2)
                 minDate = dateArray(0)
 
-                ' Whole days from the first to the last row. The table must be in date order for
-                ' this to be the span.
-                dateRange = dateArray(dateArray.Length - 1).Subtract(minDate).Days
+                ' Seconds from the first to the last row, like the durations. The table must be in
+                ' date order for this to be the span.
+                dateRange = dateArray(dateArray.Length - 1).Subtract(minDate).TotalSeconds
                 chartpie.ZoomInWidthLimit = minDuration / dateRange
 
                 ' Initialize the view port to show the latest 1 year

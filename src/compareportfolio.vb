@@ -49,11 +49,11 @@ Public Class compareportfolio
             c.yAxis().setTitle("Smartstock")
             c.yAxis2().setTitle("BuyandHold")
 
-            Dim lines As ChartDirector.LineLayer = c.addLineLayer(BuyandHoldcol, &HC00000)
+            Dim lines As ChartDirector.LineLayer = c.addLineLayer(Smartstockcol, &HC00000)
             lines.setHTMLImageMap("", "", "title='Smartstock:{value}'")
             lines.setLineWidth(3)
 
-            lines = c.addLineLayer(Smartstockcol, &HC000)
+            lines = c.addLineLayer(BuyandHoldcol, &HC000)
             lines.setHTMLImageMap("", "", "title='BuyandHold:{value}'")
             lines.setLineWidth(3)
 
@@ -67,9 +67,9 @@ Public Class compareportfolio
                 Dim dateArray As DateTime() = t.getColAsDateTime(2)
                 minDate = dateArray(0)
 
-                ' Whole days from the first to the last row. The table must be in date order for
-                ' this to be the span.
-                dateRange = dateArray(dateArray.Length - 1).Subtract(minDate).Days
+                ' Seconds from the first to the last row, like the durations. The table must be in
+                ' date order for this to be the span.
+                dateRange = dateArray(dateArray.Length - 1).Subtract(minDate).TotalSeconds
                 chartpie.ZoomInWidthLimit = minDuration / dateRange
 
                 ' Initialize the view port to show the latest 1 year

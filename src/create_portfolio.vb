@@ -57,8 +57,8 @@ Public Class create_portfolio
         End Try
     End Sub
     ''' <summary>
-    ''' Removes the selected portfolio, then its equities by id, then its trades by name. Only a Yes
-    ''' answer deletes; No and Cancel just reload.
+    ''' Removes the selected portfolio, then its equities by id, then their trades. Only a Yes answer
+    ''' deletes; No and Cancel just reload.
     ''' </summary>
     Private Sub btndelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btndelete.Click
         Try
@@ -78,11 +78,10 @@ Public Class create_portfolio
                     com.Parameters.AddWithValue("@fkportfolioid", RadGridView1.CurrentRow.Cells.Item(0).Value)
                     com.ExecuteNonQuery()
 
-                    ' Trades are linked by portfolio name, so the text box must still hold the
-                    ' selected row's name at this point.
+                    ' Trades belong to the portfolio through its equities, deleted above, so the
+                    ' trades left without an equity are removed.
                     com.Parameters.Clear()
-                    com.CommandText = "delete from trades where portname = ?"
-                    com.Parameters.AddWithValue("@portname", txtportfolioname.Text)
+                    com.CommandText = "delete from trades where fkequityid not in (select pkequityid from equity)"
                     com.ExecuteNonQuery()
 
 

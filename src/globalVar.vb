@@ -80,11 +80,12 @@ Module globalVar
             lookupresponse.Close()
             internetconn = True
         Catch ex As Exception
-            ' A failed check after an earlier success shows the error and leaves internetconn
-            ' True; it stays False only if no check has succeeded yet.
+            ' A failed check after an earlier success shows the error; either way internetconn
+            ' ends False.
             If internetconn = True Then
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
                 uploaderror(ex.Message, ex.StackTrace)
+                internetconn = False
             Else
                 internetconn = False
             End If

@@ -23,10 +23,11 @@ Public Class onlineusers
             da.Fill(dst, "equity")
             dataGridView1.DataSource = dst.Tables("equity")
             Label1.Text = "No of users are " & dataGridView1.RowCount
-            mysqlconn.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
             uploaderror(ex.Message, ex.StackTrace)
+        Finally
+            mysqlconn.Close()
         End Try
 
     End Sub

@@ -53,6 +53,8 @@ Public Class portfoliocash
             ' image map is attached to the viewer.
             ax.setHTMLImageMap("", "", "title='Cash:{value}'")
             ax.setLineWidth(3)
+            ' Cash is drawn against the right axis, titled for it.
+            ax.setUseYAxis2()
             ax = c.addAreaLayer(tradedate, &HC00000)
             ax.setHTMLImageMap("", "", "title='Portfolio:{value}'")
             ax.setLineWidth(3)
@@ -71,7 +73,7 @@ Public Class portfoliocash
             ' Set the starting date of the date series as the start date of the price series
             minDate = timeStamps(0)
             'Set the range of the x-axis as the duration of the price series
-            dateRange = timeStamps(timeStamps.Length - 1).Subtract(minDate).Days
+            dateRange = timeStamps(timeStamps.Length - 1).Subtract(minDate).TotalSeconds
 
             ' Set the zoom in limit
             chartpie.ZoomInWidthLimit = minDuration / dateRange

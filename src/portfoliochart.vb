@@ -38,7 +38,9 @@ Public Class Portfoliochart
                 ' from piling up.
                 com.Parameters.Clear()
                 com.Parameters.AddWithValue("@fkportfolioid", portfolioexplorer.cmbport.SelectedValue)
-                Dim t As New DBTable(com.ExecuteReader)
+                Dim reader As OleDb.OleDbDataReader = com.ExecuteReader
+                Dim t As New DBTable(reader)
+                reader.Close()
                 ' Get the data from the query into arrays
                 data = t.getCol(1)
                 ' Both arrays follow row order, so data(i) and labels(i) belong to the same
@@ -49,7 +51,7 @@ Public Class Portfoliochart
 
                 Dim c As New PieChart(650, 417)
                 With c
-                    With .addTitle("Portfolio view of " & portfolioexplorer.cmbport.SelectedText & "", "Times New Roman Bold Italic", 15)
+                    With .addTitle("Portfolio view of " & portfolioexplorer.cmbport.Text & "", "Times New Roman Bold Italic", 15)
                         ' Set the title background to metallic pink
                         .setBackground(Chart.metalColor(&HFF9999))
                     End With
@@ -84,7 +86,7 @@ Public Class Portfoliochart
 
                     ' Gives each sector a hover tooltip with its label, value and percent share.
                     viewer.ImageMap = .getHTMLImageMap("clickable", "", _
-                     "title='{label}: Rs. {value}K ({percent}%)'")
+                     "title='{label}: Rs. {value} ({percent}%)'")
 
                 End With
             End If

@@ -147,8 +147,8 @@ Public Class stockdatabase
                     Sql = Sql.Remove(sqllen - 1, 1)
                     cmdSql = " WHERE yahoonse = ?"
                     ' OleDb binds parameters by position, not name, so the WHERE value must be
-                    ' added after all SET values.
-                    com.Parameters.AddWithValue("@where_yahoonse", YahoonseTextBox.Text)
+                    ' added after all SET values. It is the symbol the row had before the edit.
+                    com.Parameters.AddWithValue("@where_yahoonse", editrow("yahoonse", DataRowVersion.Original))
                     cmdSql = Sql & cmdSql
                     com.Connection = conn
                     com.CommandText = cmdSql

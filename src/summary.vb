@@ -1,8 +1,8 @@
 Imports Telerik.WinControls.UI
 Public Class summary
     ''' <summary>
-    ''' Set during Load and read by every tab click handler. Those handlers have no Try block, so a
-    ''' missing or unreadable file raises an error there.
+    ''' Set during Load and read by every tab click handler. Those handlers have no Try block, so an
+    ''' unreadable file raises an error there; a missing one leaves the grid empty.
     ''' </summary>
     Dim path As String
     Private Sub summary_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -64,11 +64,11 @@ Public Class summary
                         If currentRow(0) <> "SYMBOL" Then
                             Dim TempDataRow As DataRow = temptable.NewRow
                             TempDataRow(0) = currentRow(0)
-                            ' Field 5 minus field 7 is rounded to two decimals by the "##.##"
+                            ' Field 5 minus field 7 is rounded to two decimals by the "0.##"
                             ' format before scaling, so the rounding applies to the price
                             ' difference and not to the percentage. For example, 110 and 100 give
                             ' a difference of 10, and 10 * 100 / 100 = 10.
-                            TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "##.##") * 100 / currentRow(7))
+                            TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "0.##") * 100 / currentRow(7))
                             temptable.Rows.Add(TempDataRow)
                             rowcount += 1
                         End If
@@ -105,6 +105,7 @@ Public Class summary
     ''' </summary>
     Private Sub Top_loosers(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem2.Click
 
+        If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
         Dim file_path As String = path
         Dim delimiter As String = ","
 
@@ -127,7 +128,7 @@ Public Class summary
                     TempDataRow(0) = currentRow(0)
                     ' The operands are reversed so that a fall shows as a positive figure. For
                     ' example, 90 against 100 gives (100 - 90) * 100 / 100 = 10.
-                    TempDataRow(1) = Val(Format(currentRow(7) - currentRow(5), "##.##") * 100 / currentRow(7))
+                    TempDataRow(1) = Val(Format(currentRow(7) - currentRow(5), "0.##") * 100 / currentRow(7))
                     temptable.Rows.Add(TempDataRow)
                     rowcount += 1
                 End If
@@ -143,6 +144,7 @@ Public Class summary
 
     Private Sub Volume_hitter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem3.Click
 
+        If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
         Dim file_path As String = path
         Dim delimiter As String = ","
 
@@ -163,7 +165,7 @@ Public Class summary
                 If currentRow(0) <> "SYMBOL" Then
                     Dim TempDataRow As DataRow = temptable.NewRow
                     TempDataRow(0) = currentRow(0)
-                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "##.##") * 100 / currentRow(7))
+                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "0.##") * 100 / currentRow(7))
                     temptable.Rows.Add(TempDataRow)
                     rowcount += 1
                 End If
@@ -178,6 +180,7 @@ Public Class summary
     End Sub
 
     Private Sub weekly_gainer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem4.Click
+        If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
         Dim file_path As String = path
         Dim delimiter As String = ","
 
@@ -216,6 +219,7 @@ Public Class summary
 
     Private Sub weekly_looser(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem5.Click
 
+        If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
         Dim file_path As String = path
         Dim delimiter As String = ","
 
@@ -237,7 +241,7 @@ Public Class summary
                     Dim TempDataRow As DataRow = temptable.NewRow
                     TempDataRow(0) = currentRow(0)
                     ' Uses the same formula and rounding as the load handler.
-                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "##.##") * 100 / currentRow(7))
+                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "0.##") * 100 / currentRow(7))
                     temptable.Rows.Add(TempDataRow)
                     rowcount += 1
                 End If
@@ -253,6 +257,7 @@ Public Class summary
 
     Private Sub Monthly_gainer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem6.Click
 
+        If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
         Dim file_path As String = path
         Dim delimiter As String = ","
 
@@ -274,7 +279,7 @@ Public Class summary
                     Dim TempDataRow As DataRow = temptable.NewRow
                     TempDataRow(0) = currentRow(0)
                     ' Uses the same formula and rounding as the load handler.
-                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "##.##") * 100 / currentRow(7))
+                    TempDataRow(1) = Val(Format(currentRow(5) - currentRow(7), "0.##") * 100 / currentRow(7))
                     temptable.Rows.Add(TempDataRow)
                     rowcount += 1
                 End If

@@ -193,15 +193,11 @@ Public Class Techrecommend
         End Set
     End Property
 
-    ''' <summary>
-    ''' Price is exposed as Integer over a Single field, so reads and writes round to the nearest
-    ''' whole number with halves going to the even side: 12.5 becomes 12, 13.5 becomes 14.
-    ''' </summary>
-    Public Property price() As Integer
+    Public Property price() As Single
         Get
             Return mprice
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Single)
             mprice = value
         End Set
     End Property

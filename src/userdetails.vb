@@ -21,6 +21,7 @@ Public Class userdetails
 
             da.Fill(dst, "users")
             DataGridView1.DataSource = dst.Tables("users")
+            DataGridView1.Columns(1).Visible = False
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")
@@ -154,6 +155,7 @@ Public Class userdetails
                                 dr(ctrl.Name.Replace("TextBox", "")) = ctrl.Text
                             End If
                         Next
+                        dr("Password") = hashpassword(PasswordTextBox.Text)
                         dst.Tables("users").Rows.Add(dr)
 
                         Dim da2 As New OleDbCommandBuilder(da)
@@ -182,7 +184,8 @@ Public Class userdetails
 
                         com.CommandText = str
                         com.Parameters.Clear()
-                        com.Parameters.AddWithValue("?", PasswordTextBox.Text)
+                        ' A password left as loaded keeps its stored hash; a new one is hashed.
+                        com.Parameters.AddWithValue("?", If(PasswordTextBox.Text = dst.Tables("users").Rows(Me.DataGridView1.CurrentRow.Index)("Password", DataRowVersion.Original).ToString, PasswordTextBox.Text, hashpassword(PasswordTextBox.Text)))
                         com.Parameters.AddWithValue("?", LastNameTextBox.Text)
                         com.Parameters.AddWithValue("?", FirstNameTextBox.Text)
                         com.Parameters.AddWithValue("?", MinTradeAmountTextBox.Text)
@@ -193,6 +196,8 @@ Public Class userdetails
                         com.ExecuteNonQuery()
 
                         MsgBox("Record has been updated", MsgBoxStyle.Information)
+                        ' Reloaded, so that a later edit starts from the saved values.
+                        loaddata()
 
                         DataGridView1.Enabled = True
                     Catch ex As Exception
@@ -214,6 +219,16 @@ Public Class userdetails
             uploaderror(ex.Message, ex.StackTrace)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A password is stored as a salted PBKDF2 (SHA-256) hash: the salt and the hash in Base64,
+    ''' joined by ":".
+    ''' </summary>
+    Private Function hashpassword(ByVal password As String) As String
+        Using pbkdf2 As New Security.Cryptography.Rfc2898DeriveBytes(password, 16, 100000, Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(pbkdf2.Salt) & ":" & Convert.ToBase64String(pbkdf2.GetBytes(32))
+        End Using
+    End Function
 
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closebutton.Click
         Try

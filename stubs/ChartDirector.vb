@@ -111,6 +111,10 @@ Namespace Global.ChartDirector
 
         Public Sub setDataLabelFormat(ByVal formatString As String)
         End Sub
+
+        Public Sub setUseYAxis2()
+            OnAxis2 = True
+        End Sub
     End Class
 
     Public Class LineLayer
@@ -131,10 +135,6 @@ Namespace Global.ChartDirector
         Inherits Layer
         Friend Sub New(ByVal data() As Double, ByVal color As Integer, ByVal name As String)
             MyBase.New(data, color, name)
-        End Sub
-
-        Public Sub setUseYAxis2()
-            OnAxis2 = True
         End Sub
     End Class
 

@@ -91,6 +91,29 @@ Namespace Global.TicTacTec.TA.Library
             Return Emit(series, optInTimePeriod - 1, startIdx, endIdx, outBegIdx, outNBElement, outReal)
         End Function
 
+        ''' <summary>
+        ''' Slow stochastic: fast %K = 100 x (close - lowest low) / (highest high - lowest low) over
+        ''' fastK bars (0 where the range is 0); slow %K is its average over slowK bars and %D the
+        ''' average of slow %K over slowD bars.
+        ''' </summary>
+        Public Shared Function Stoch(ByVal startIdx As Integer, ByVal endIdx As Integer, ByVal inHigh() As Double, ByVal inLow() As Double, ByVal inClose() As Double, ByVal optInFastK_Period As Integer, ByVal optInSlowK_Period As Integer, ByVal optInSlowK_MAType As MAType, ByVal optInSlowD_Period As Integer, ByVal optInSlowD_MAType As MAType, ByRef outBegIdx As Integer, ByRef outNBElement As Integer, ByVal outSlowK() As Double, ByVal outSlowD() As Double) As RetCode
+            Dim fastK(endIdx) As Double
+            For i As Integer = optInFastK_Period - 1 To endIdx
+                Dim lowest As Double = Double.MaxValue, highest As Double = Double.MinValue
+                For k As Integer = i - optInFastK_Period + 1 To i
+                    lowest = Math.Min(lowest, inLow(k))
+                    highest = Math.Max(highest, inHigh(k))
+                Next
+                If highest > lowest Then fastK(i) = 100 * (inClose(i) - lowest) / (highest - lowest)
+            Next
+            Dim first As Integer = optInFastK_Period - 1
+            Dim slowK() As Double = If(optInSlowK_MAType = MAType.Ema, EmaSeries(fastK, first, endIdx, optInSlowK_Period), SmaSeries(fastK, first, endIdx, optInSlowK_Period))
+            first += optInSlowK_Period - 1
+            Dim slowD() As Double = If(optInSlowD_MAType = MAType.Ema, EmaSeries(slowK, first, endIdx, optInSlowD_Period), SmaSeries(slowK, first, endIdx, optInSlowD_Period))
+            Emit(slowK, first + optInSlowD_Period - 1, startIdx, endIdx, outBegIdx, outNBElement, outSlowK)
+            Return Emit(slowD, first + optInSlowD_Period - 1, startIdx, endIdx, outBegIdx, outNBElement, outSlowD)
+        End Function
+
         ''' <summary>ROC = (x / x n bars back - 1) x 100.</summary>
         Public Shared Function Roc(ByVal startIdx As Integer, ByVal endIdx As Integer, ByVal inReal() As Double, ByVal optInTimePeriod As Integer, ByRef outBegIdx As Integer, ByRef outNBElement As Integer, ByVal outReal() As Double) As RetCode
             Dim series(endIdx) As Double

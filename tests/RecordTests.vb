@@ -29,9 +29,11 @@ Public Class RecordTests
                 Assert.Equal("KAVERI", form.YahoonseTextBox.Text)
                 form.NameTextBox.Focus()
                 form.NameTextBox.Text = "Kaveri Textiles Limited"
+                form.YahoonseTextBox.Focus()
+                form.YahoonseTextBox.Text = "KAVERITX"
                 form.Save_button.Focus()
                 form.Save_button.PerformClick()
-                Assert.Equal("Kaveri Textiles Limited,KAVERI", Query("select * from qoutense"))
+                Assert.Equal("Kaveri Textiles Limited,KAVERITX", Query("select * from qoutense"))
                 Reply = DialogResult.Yes
                 form.DataGridView1.CurrentCell = form.DataGridView1.Rows(0).Cells(0)
                 form.Delete_button.PerformClick()
@@ -40,6 +42,7 @@ Public Class RecordTests
         Assert.Equal({"Smartstock: New record has been added", "Smartstock: Record has been updated", "Confirmation: Are you Sure You want to Delete Kaveri Textiles Limited"}, Messages)
     End Sub
 
+    ''' <summary>A new password is kept as a salted hash; a second edit starts from the saved values.</summary>
     <Fact>
     Public Sub UserDetailsAreEditedSavedAndDeleted()
         Run(Sub()
@@ -50,14 +53,24 @@ Public Class RecordTests
                 Assert.Equal("ravi", form.LoginIDTextBox.Text)
                 form.BrokerFeeTextBox.Text = "0.02"
                 form.MinTradeAmountTextBox.Text = "2000"
+                form.PasswordTextBox.Focus()
+                form.PasswordTextBox.Text = "secret"
+                form.saveButton.Focus()
                 form.saveButton.PerformClick()
                 Assert.Equal("0.02,2000", Query("select BrokerFee, MinTradeAmount from users"))
+                Dim stored As String = Query("select Password from users")
+                Assert.Matches("^[A-Za-z0-9+/]{22}==:[A-Za-z0-9+/]{43}=$", stored)
+                form.DataGridView1.CurrentCell = form.DataGridView1.Rows(0).Cells(0)
+                form.updatebutton.PerformClick()
+                form.LastNameTextBox.Text = "Kumar"
+                form.saveButton.PerformClick()
+                Assert.Equal(stored & ",Kumar,0.02", Query("select Password, LastName, BrokerFee from users"))
                 Reply = DialogResult.Yes
                 form.DataGridView1.CurrentCell = form.DataGridView1.Rows(0).Cells(0)
                 form.deletebutton.PerformClick()
                 Assert.Equal("", Query("select * from users"))
             End Sub)
-        Assert.Equal({"Smartstock: Record has been updated", "Confirmation: Are you Sure You want to Delete ravi"}, Messages)
+        Assert.Equal({"Smartstock: Record has been updated", "Smartstock: Record has been updated", "Confirmation: Are you Sure You want to Delete ravi"}, Messages)
     End Sub
 
     <Fact>

@@ -30,6 +30,16 @@ Public Class TradeTests
         Return App.Forms.Recommendation.DataGridView1
     End Function
 
+    ''' <summary>Opens the row's Buy or Sell trade, enters shares and price, and saves it.</summary>
+    Private Sub Trade(ByVal row As Integer, ByVal side As String, ByVal shares As String, ByVal price As String)
+        Advice.CurrentCell = Advice.Rows(row).Cells(1)
+        If side = "Buy" Then App.Forms.Recommendation.btnbuy.PerformClick() Else App.Forms.Recommendation.btnsell.PerformClick()
+        Assert.Equal(side, App.Forms.Addtrade.Label6.Text)
+        App.Forms.Addtrade.tradedsharesTextBox.Text = shares
+        App.Forms.Addtrade.PricepershareTextBox.Text = price
+        App.Forms.Addtrade.savebutton.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub AFallBuysARiseSellsAndNoChangeHolds()
         Run(Sub()
@@ -43,47 +53,57 @@ Public Class TradeTests
         Run(Sub()
                 App.Forms.portfolioexplorer.btnchart.PerformClick()
                 Assert.Equal(3, Regex.Matches(App.Forms.Portfoliochart.chartpie.ImageMap, "<area").Count)
-                Assert.Contains("title='KAVERI: Rs. 10000K (33.3%)'", App.Forms.Portfoliochart.chartpie.ImageMap)
+                Assert.Contains("title='KAVERI: Rs. 10000 (33.3%)'", App.Forms.Portfoliochart.chartpie.ImageMap)
                 Assert.NotNull(App.Forms.Portfoliochart.chartpie.Image)
             End Sub)
         Assert.Empty(Messages)
     End Sub
 
-    ''' <summary>A buy adds shares and spends cash; a sell takes shares off and brings cash in.</summary>
+    ''' <summary>
+    ''' A buy adds shares and spends cash; a sell takes shares off and brings cash in. The broker fee
+    ''' of 0.05 on the entered trade is added to the commission, negated on a sell.
+    ''' </summary>
     <Theory>
-    <InlineData(0, "Buy", "33", "70", "70,11155,7690,133")>
-    <InlineData(1, "Sell", "13", "130", "130,10000,11690,87")>
+    <InlineData(0, "Buy", "33", "70", "70,11155,7690,133,120.5")>
+    <InlineData(1, "Sell", "13", "130", "130,10000,11690,87,-79.5")>
     Public Sub TheAdvisedTradeFoldsIntoTheHolding(ByVal row As Integer, ByVal side As String, ByVal shares As String, ByVal price As String, ByVal holding As String)
         Run(Sub()
-                Advice.CurrentCell = Advice.Rows(row).Cells(1)
-                If side = "Buy" Then App.Forms.Recommendation.btnbuy.PerformClick() Else App.Forms.Recommendation.btnsell.PerformClick()
-                Dim trade As Addtrade = App.Forms.Addtrade
-                Assert.Equal(side, trade.Label6.Text)
-                trade.tradedsharesTextBox.Text = shares
-                trade.PricepershareTextBox.Text = price
-                trade.savebutton.PerformClick()
-                Assert.Equal(holding, Query("select LastTradePrice, PortControl, CurrentCash, CurrentShares from Equity where pkEquityID = " & row + 1))
+                Trade(row, side, shares, price)
+                Assert.Equal(holding, Query("select LastTradePrice, PortControl, CurrentCash, CurrentShares, round(Commission, 2) from Equity where pkEquityID = " & row + 1))
                 Assert.Equal("100,Buy|" & shares & "," & side, Query("select TradedShares, BuySellType from Trades where fkEquityID = " & row + 1))
                 Assert.Equal("Hold", Advice.Rows(row).Cells("Recommendation").Value)
             End Sub)
     End Sub
 
     <Fact>
+    Public Sub ASoldOutHoldingIsAdvisedToBuyBack()
+        Run(Sub()
+                Trade(1, "Sell", "100", "130")
+                Assert.Equal("SUNRISE,130,0,Buy,130,77,0,0", String.Join(",", CType(Advice.DataSource, DataTable).Rows(1).ItemArray.Skip(1)))
+            End Sub)
+        Assert.Equal({"Smartstock: New record has been added"}, Messages)
+    End Sub
+
+    ''' <summary>The trade loaded with Select Row is the one updated, whichever row is clicked after.</summary>
+    <Fact>
     Public Sub ATradeRowIsSelectedUpdatedAndDeleted()
         Run(Sub()
+                Trade(1, "Sell", "13", "130")
                 Advice.CurrentCell = Advice.Rows(1).Cells(1)
                 App.Forms.Recommendation.btnsell.PerformClick()
-                Dim trade As Addtrade = App.Forms.Addtrade
-                Assert.Equal("Sell", trade.Label6.Text)
-                trade.btnedit.PerformClick()
-                Assert.Equal("100", trade.tradedsharesTextBox.Text)
-                trade.tradedsharesTextBox.Text = "90"
-                trade.Btnupdate.PerformClick()
-                Assert.Equal("90,Buy,SUNRISE,Growth", Query("select TradedShares, BuySellType, EquitySymbol, portname from Trades where fkEquityID = 2"))
+                Dim form As Addtrade = App.Forms.Addtrade
+                form.dataGridView1.CurrentRow = form.dataGridView1.Rows(0)
+                form.btnedit.PerformClick()
+                Assert.Equal("100", form.tradedsharesTextBox.Text)
+                form.tradedsharesTextBox.Text = "90"
+                form.dataGridView1.CurrentRow = form.dataGridView1.Rows(1)
+                form.Btnupdate.PerformClick()
+                Assert.Equal("90,Buy,SUNRISE,Growth|13,Sell,SUNRISE,Growth", Query("select TradedShares, BuySellType, EquitySymbol, portname from Trades where fkEquityID = 2"))
                 Reply = DialogResult.Yes
-                trade.btnedit.PerformClick()
-                trade.deletebutton.PerformClick()
-                Assert.Equal("", Query("select * from Trades where fkEquityID = 2"))
+                form.dataGridView1.CurrentRow = form.dataGridView1.Rows(1)
+                form.btnedit.PerformClick()
+                form.deletebutton.PerformClick()
+                Assert.Equal("90", Query("select TradedShares from Trades where fkEquityID = 2"))
             End Sub)
     End Sub
 End Class

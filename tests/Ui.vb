@@ -121,7 +121,10 @@ Public Module Look
         Return form.Controls.OfType(Of Telerik.WinControls.UI.RadGridView).First
     End Function
 
-    ''' <summary>Adds a holding through Add Equity: picks the symbol, selects it, enters price and shares, saves.</summary>
+    ''' <summary>
+    ''' Adds a holding through Add Equity: picks the symbol, selects it, enters price, shares and the
+    ''' purchase date 5 Jan 2026, saves.
+    ''' </summary>
     Public Sub AddHolding(ByVal symbol As String, ByVal price As String, ByVal shares As String)
         Entry("Add Equity")
         Dim form As addequity = App.Forms.addequity
@@ -130,6 +133,7 @@ Public Module Look
         form.OriginalPriceTextBox.Text = price
         form.OriginalSharesTextBox.Text = shares
         form.commissionbuyTextBox.Text = "5"
+        form.EquityStartDateDateTimePicker.Value = New Date(2026, 1, 5)
         form.savebutton.PerformClick()
     End Sub
 
