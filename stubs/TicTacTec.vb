@@ -42,6 +42,11 @@ Namespace Global.TicTacTec.TA.Library
             Return result
         End Function
 
+        ''' <summary>The average of the given type: EmaSeries or SmaSeries.</summary>
+        Private Shared Function AverageSeries(ByVal x() As Double, ByVal first As Integer, ByVal last As Integer, ByVal period As Integer, ByVal type As MAType) As Double()
+            Return If(type = MAType.Ema, EmaSeries(x, first, last, period), SmaSeries(x, first, last, period))
+        End Function
+
         ''' <summary>Copies bars lookback (or startIdx) to endIdx of a series into outReal from index 0.</summary>
         Private Shared Function Emit(ByVal series() As Double, ByVal lookback As Integer, ByVal startIdx As Integer, ByVal endIdx As Integer, ByRef outBegIdx As Integer, ByRef outNBElement As Integer, ByVal outReal() As Double) As RetCode
             outBegIdx = Math.Max(startIdx, lookback)
@@ -51,7 +56,7 @@ Namespace Global.TicTacTec.TA.Library
         End Function
 
         Public Shared Function MovingAverage(ByVal startIdx As Integer, ByVal endIdx As Integer, ByVal inReal() As Double, ByVal optInTimePeriod As Integer, ByVal optInMAType As MAType, ByRef outBegIdx As Integer, ByRef outNBElement As Integer, ByVal outReal() As Double) As RetCode
-            Dim series() As Double = If(optInMAType = MAType.Ema, EmaSeries(inReal, 0, endIdx, optInTimePeriod), SmaSeries(inReal, 0, endIdx, optInTimePeriod))
+            Dim series() As Double = AverageSeries(inReal, 0, endIdx, optInTimePeriod, optInMAType)
             Return Emit(series, optInTimePeriod - 1, startIdx, endIdx, outBegIdx, outNBElement, outReal)
         End Function
 
@@ -107,9 +112,9 @@ Namespace Global.TicTacTec.TA.Library
                 If highest > lowest Then fastK(i) = 100 * (inClose(i) - lowest) / (highest - lowest)
             Next
             Dim first As Integer = optInFastK_Period - 1
-            Dim slowK() As Double = If(optInSlowK_MAType = MAType.Ema, EmaSeries(fastK, first, endIdx, optInSlowK_Period), SmaSeries(fastK, first, endIdx, optInSlowK_Period))
+            Dim slowK() As Double = AverageSeries(fastK, first, endIdx, optInSlowK_Period, optInSlowK_MAType)
             first += optInSlowK_Period - 1
-            Dim slowD() As Double = If(optInSlowD_MAType = MAType.Ema, EmaSeries(slowK, first, endIdx, optInSlowD_Period), SmaSeries(slowK, first, endIdx, optInSlowD_Period))
+            Dim slowD() As Double = AverageSeries(slowK, first, endIdx, optInSlowD_Period, optInSlowD_MAType)
             Emit(slowK, first + optInSlowD_Period - 1, startIdx, endIdx, outBegIdx, outNBElement, outSlowK)
             Return Emit(slowD, first + optInSlowD_Period - 1, startIdx, endIdx, outBegIdx, outNBElement, outSlowD)
         End Function

@@ -55,10 +55,11 @@ Public Class MarketTests
     Public Sub TheSummaryShowsAnUnchangedStockAndNothingOffline()
         Dim settings As Smartstock.My.MySettings = Smartstock.My.MySettings.Default
         Dim checkurl As String = settings.checkurl
+        Dim history As String = IO.Path.Combine(Application.StartupPath, "history")
         Try
             Run(Sub()
                     Entry("Market Summary")
-                    Dim bhav As String = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "history"), "cm*bhav.csv").Single
+                    Dim bhav As String = IO.Directory.GetFiles(history, "cm*bhav.csv").Single
                     App.Forms.summary.Close()
                     IO.File.WriteAllLines(bhav, {"SYMBOL,SERIES,OPEN,HIGH,LOW,CLOSE,LAST,PREVCLOSE", "KAVERI,EQ,100,100,100,100,100,100"})
                     For Each offline As Boolean In {False, True}
@@ -80,7 +81,7 @@ Public Class MarketTests
                 End Sub)
         Finally
             settings("checkurl") = checkurl
-            Array.ForEach(IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "history"), "cm*bhav.csv"), AddressOf IO.File.Delete)
+            Array.ForEach(IO.Directory.GetFiles(history, "cm*bhav.csv"), AddressOf IO.File.Delete)
         End Try
         Assert.Empty(Messages)
     End Sub
