@@ -1,6 +1,6 @@
 Public Class Priceqty
     Dim minDate As DateTime ' The starting date of all data series
-    Dim dateRange As Double ' Duration of the data series in number of days
+    Dim dateRange As Double ' Duration of the data series in seconds
     Dim currentDuration As Double = 360 * 24 * 3600 ' Initial zoom duration = 360 days
     Dim minDuration As Double = 10 * 24 * 3600 ' Can zoom until 10 days
     Dim hasFinishedInitialization As Boolean = False ' Flag to let use know that charts are ready
@@ -17,7 +17,7 @@ Public Class Priceqty
         End Try
     End Sub
 
-    Private Sub Portfoliochart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Priceqty_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
 
@@ -36,16 +36,14 @@ Public Class Priceqty
 
             ' Column 0 is drawn as the price line on the left axis, and column 3 as quantity bars
             ' on the right axis.
-            Dim date_ap() As Double = t.getCol(0)
-            Dim volume() As Double = t.getCol(1)
-            date_ap = t.getCol(0)
-            volume = t.getCol(3)
+            Dim price() As Double = t.getCol(0)
+            Dim stockqty() As Double = t.getCol(3)
             c.yAxis().setTitle("Price")
             c.yAxis2().setTitle("Stock Qty")
-            Dim ax As ChartDirector.LineLayer = c.addLineLayer(date_ap, &HC00000)
+            Dim ax As ChartDirector.LineLayer = c.addLineLayer(price, &HC00000)
             ax.setHTMLImageMap("", "", "title='Price:{value}'")
             ax.setLineWidth(3)
-            Dim ax1 As ChartDirector.BarLayer = c.addBarLayer(volume, &HC000)
+            Dim ax1 As ChartDirector.BarLayer = c.addBarLayer(stockqty, &HC000)
             ' The bars are moved to the right axis so share counts do not share a scale with
             ' prices.
             ax1.setUseYAxis2()
@@ -54,7 +52,7 @@ Public Class Priceqty
 
             ' With fewer than two rows there is no date range to compute, so the form closes and
             ' nothing else is drawn.
-            If volume.Length < 2 Then
+            If stockqty.Length < 2 Then
                 Me.Close()
                 Exit Sub
 

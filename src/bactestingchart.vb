@@ -25,7 +25,7 @@ Public Class bactestingchart
         End Try
     End Sub
 
-    Private Sub Portfoliochart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub bactestingchart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             createChart(chartpie, "piechart")
         Catch ex As Exception
@@ -41,10 +41,7 @@ Public Class bactestingchart
             c.setPlotArea(70, 20, 750, 370)
 
             Dim Closecol As Double() = t.getCol(0)
-            Dim Volumecol As Double() = t.getCol(1)
-
-            Closecol = t.getCol(0)
-            Volumecol = t.getCol(1)
+            Dim Tradecol As Double() = t.getCol(1)
 
             c.yAxis().setTitle("Price")
             c.yAxis2().setTitle("Buy or Sell")
@@ -53,17 +50,17 @@ Public Class bactestingchart
             lines.setLineWidth(3)
             lines.setHTMLImageMap("", "", "title='Price:{value}'")
 
-            Dim bars As ChartDirector.BarLayer = c.addBarLayer(Volumecol, &HC000)
+            Dim bars As ChartDirector.BarLayer = c.addBarLayer(Tradecol, &HC000)
             bars.setUseYAxis2()
             bars.setHTMLImageMap("", "", "title='Buy/Sell:{value} Shares'")
 
             bars.setDataLabelFormat("{value|0}")
             ' Splits quantities by sign so buys (zero or more) and sells (below zero) get their
-            ' own colours. Other entries become 1.7e+308, which ChartDirector treats as no value.
-            bars.addDataSet(New ChartDirector.ArrayMath(Volumecol).selectGEZ(Nothing, 1.7e+308).result(), &H6666FF)
-            bars.addDataSet(New ChartDirector.ArrayMath(Volumecol).selectLTZ(Nothing, 1.7e+308).result(), &HFF6600)
+            ' own colours. Other entries become NoValue.
+            bars.addDataSet(New ChartDirector.ArrayMath(Tradecol).selectGEZ(Nothing, ChartDirector.Chart.NoValue).result(), &H6666FF)
+            bars.addDataSet(New ChartDirector.ArrayMath(Tradecol).selectLTZ(Nothing, ChartDirector.Chart.NoValue).result(), &HFF6600)
 
-            Dim dateCount = Volumecol.Length
+            Dim dateCount = Tradecol.Length
             ' Fewer than two rows give no date span to zoom over, so the window closes without
             ' drawing.
             If dateCount < 2 Then

@@ -25,7 +25,7 @@ Public Class compareportfolio
         End Try
     End Sub
 
-    Private Sub Portfoliochart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub compareportfolio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             createChart(chartpie, "piechart")
         Catch ex As Exception
@@ -40,11 +40,8 @@ Public Class compareportfolio
 
             c.setPlotArea(70, 20, 750, 370)
 
-            Dim BuyandHoldcol As Double() = t.getCol(0)
-            Dim Smartstockcol As Double() = t.getCol(1)
-
-            BuyandHoldcol = t.getCol(4)
-            Smartstockcol = t.getCol(5)
+            Dim BuyandHoldcol As Double() = t.getCol(4)
+            Dim Smartstockcol As Double() = t.getCol(5)
 
             c.yAxis().setTitle("Smartstock")
             c.yAxis2().setTitle("BuyandHold")

@@ -1,6 +1,6 @@
 Public Class portfoliocash
     Dim minDate As DateTime ' The starting date of all data series
-    Dim dateRange As Double ' Duration of the data series in number of days
+    Dim dateRange As Double ' Duration of the data series in seconds
     Dim currentDuration As Double = 360 * 24 * 3600 ' Initial zoom duration = 360 days
     Dim minDuration As Double = 10 * 24 * 3600 ' Can zoom until 10 days
     Dim hasFinishedInitialization As Boolean = False ' Flag to let use know that charts are ready
@@ -17,7 +17,7 @@ Public Class portfoliocash
         End Try
     End Sub
 
-    Private Sub Portfoliochart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub portfoliocash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
 
@@ -39,30 +39,25 @@ Public Class portfoliocash
             Dim t As New ChartDirector.DBTable(globalVar.temptable)
             c.setPlotArea(70, 20, 750, 370)
 
-            Dim tradedate() As Double = t.getCol(0)
-            Dim close() As Double = t.getCol(1)
-            ' Column 6 is what gets plotted as Portfolio and column 7 as Cash; the reads from
-            ' columns 0 and 1 above are replaced here.
-            tradedate = t.getCol(6)
-
-            close = t.getCol(7)
+            Dim portfolio() As Double = t.getCol(6)
+            Dim cash() As Double = t.getCol(7)
             c.yAxis().setTitle("Portfolio")
             c.yAxis2().setTitle("Cash In hand")
-            Dim ax As ChartDirector.AreaLayer = c.addAreaLayer(close, &HC000)
+            Dim ax As ChartDirector.AreaLayer = c.addAreaLayer(cash, &HC000)
             ' {value} is filled in per data point, so each point shows its own tooltip once the
             ' image map is attached to the viewer.
             ax.setHTMLImageMap("", "", "title='Cash:{value}'")
             ax.setLineWidth(3)
             ' Cash is drawn against the right axis, titled for it.
             ax.setUseYAxis2()
-            ax = c.addAreaLayer(tradedate, &HC00000)
+            ax = c.addAreaLayer(portfolio, &HC00000)
             ax.setHTMLImageMap("", "", "title='Portfolio:{value}'")
             ax.setLineWidth(3)
 
 
             ' With fewer than two rows there is no first and last date to measure a range from, so
             ' the form closes before the view port is set up.
-            If close.Length < 2 Then
+            If cash.Length < 2 Then
                 Me.Close()
                 Exit Sub
 
