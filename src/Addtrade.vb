@@ -32,7 +32,7 @@ Public Class Addtrade
         End Try
 
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Addtrade_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 
@@ -52,7 +52,7 @@ Public Class Addtrade
            
             fkequityidTextBox.Text = Cequityid
             ' The masked boxes start at 0, so the commission shown on load is 0.
-            Addnew()
+            calculatecommission()
             Btnupdate.Enabled = False
             deletebutton.Enabled = False
             savebutton.Enabled = True
@@ -122,7 +122,7 @@ Public Class Addtrade
     ''' 0 for non-numeric text, so empty fields give 0. It is worked out again whenever the shares or
     ''' the price change.
     ''' </summary>
-    Private Sub Addnew() Handles tradedsharesTextBox.TextChanged, PricepershareTextBox.TextChanged
+    Private Sub calculatecommission() Handles tradedsharesTextBox.TextChanged, PricepershareTextBox.TextChanged
         Try
 
             If Label6.Text = "Buy" Then
@@ -397,12 +397,12 @@ Public Class Addtrade
 
             ' The key is read before the confirmation. With no current row this throws into the
             ' catch, and nothing is asked.
-            Dim intrtext As String = CStr(dataGridView1.CurrentRow.Cells(0).Value)
+            Dim tradeid As String = CStr(dataGridView1.CurrentRow.Cells(0).Value)
 
             com.Connection = conn
             com.CommandText = "Delete from `Trades` where pktradeid = ?"
             com.Parameters.Clear()
-            com.Parameters.AddWithValue("@pktradeid", intrtext)
+            com.Parameters.AddWithValue("@pktradeid", tradeid)
             Dim answer As DialogResult = New DialogResult()
             ' MsgBox returns MsgBoxResult, and the comparison with DialogResult.Yes works because
             ' both enums give Yes the value 6.

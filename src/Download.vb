@@ -34,12 +34,12 @@ Public Class Download
                     stocksymbol.Columns.Add("name", Type.GetType("System.String"))
                     stocksymbol.Columns.Add("yahoonse", Type.GetType("System.String"))
                 End If
-                Dim errorlog As String
+                Dim symbolfile As String
                 ' The CSV must sit beside the executable. If it is missing, the parser throws and
                 ' the Catch below reports the error.
-                errorlog = My.Application.Info.DirectoryPath + "\EQUITY_L.csv"
+                symbolfile = My.Application.Info.DirectoryPath + "\EQUITY_L.csv"
                 Dim delimiter As String = ","
-                Using parser As New TextFieldParser(errorlog)
+                Using parser As New TextFieldParser(symbolfile)
                     parser.SetDelimiters(New String() {delimiter})
                     Dim currentsymbolrow As DataRow
                     Dim row() As String

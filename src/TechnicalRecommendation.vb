@@ -18,28 +18,28 @@ Public Class TechnicalRecommendation
     Dim resultout1() As Double
     Dim resultout2() As Double
     Dim resultout3() As Double
-    Dim chartredraw As Boolean = False
+    Dim historydownloaded As Boolean = False
     Dim closeData() As Double
     Dim highData() As Double
     Dim lowData() As Double
     Private Sub btnsimulate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsimulate.Click
         Try
-            Dim ticket As String = Cmbsymbol.SelectedValue
+            Dim symbol As String = Cmbsymbol.SelectedValue
             MDIParent.Text = "Connecting and downloading stock history from Miterix.com"
             ' The history is downloaded only once per selected symbol; later runs reread the CSV
             ' already on disk.
-            If chartredraw = False Then
-                Dim chartlocation As String = My.Settings.smartstockweb & "/websmartstock/downloadhistory/Default.aspx?symbol=" & ticket & "_NS"
-                Filename = My.Application.Info.DirectoryPath & "\history\" & ticket & ".csv"
+            If historydownloaded = False Then
+                Dim historyurl As String = My.Settings.smartstockweb & "/websmartstock/downloadhistory/Default.aspx?symbol=" & symbol & "_NS"
+                Filename = My.Application.Info.DirectoryPath & "\history\" & symbol & ".csv"
                 If My.Computer.FileSystem.FileExists(Filename) = True Then
                     ' DownloadFile without the overwrite argument throws if the target exists, so
                     ' the old copy is removed first.
                     My.Computer.FileSystem.DeleteFile(Filename)
                 End If
-                My.Computer.Network.DownloadFile(chartlocation, Filename)
-                chartredraw = True
+                My.Computer.Network.DownloadFile(historyurl, Filename)
+                historydownloaded = True
             End If
-            Filename = My.Application.Info.DirectoryPath & "\history\" & ticket & ".csv"
+            Filename = My.Application.Info.DirectoryPath & "\history\" & symbol & ".csv"
             Dim currentRow As String()
             Dim aRow As String()
             Dim Delimiters As String = ","
@@ -413,6 +413,6 @@ Public Class TechnicalRecommendation
     ''' again.
     ''' </summary>
     Private Sub Cmbsymbol_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmbsymbol.SelectedIndexChanged
-        chartredraw = False
+        historydownloaded = False
     End Sub
 End Class

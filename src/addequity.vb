@@ -22,7 +22,7 @@ Public Class addequity
     Dim com As New OleDb.OleDbCommand
     Dim dst As New DataSet
     Dim dtrade As New DataSet
-    Dim newtradeid As Integer
+    Dim newequityid As Integer
     Dim equitysymbol As String
 
     ''' <summary>
@@ -42,7 +42,7 @@ Public Class addequity
 
         End Try
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub addequity_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             com.Connection = conn
 
@@ -180,7 +180,7 @@ Public Class addequity
             com.Parameters.Clear()
             reader = com.ExecuteReader
             reader.Read()
-            newtradeid = reader(0)
+            newequityid = reader(0)
             reader.Close()
 
             com.Connection = conn
@@ -195,11 +195,11 @@ Public Class addequity
             ' trade is the only one left.
             com.CommandText = "delete from trades where fkequityid=?"
             com.Parameters.Clear()
-            com.Parameters.AddWithValue("fkequityid", newtradeid)
+            com.Parameters.AddWithValue("fkequityid", newequityid)
             com.ExecuteNonQuery()
             com.CommandText = query
             com.Parameters.Clear()
-            com.Parameters.AddWithValue("fkequityid", newtradeid)
+            com.Parameters.AddWithValue("fkequityid", newequityid)
             com.Parameters.AddWithValue("pricepershare", Val(OriginalPriceTextBox.Text))
             com.Parameters.AddWithValue("commission", Val(commissionbuyTextBox.Text))
             com.Parameters.AddWithValue("tradedshares", Val(OriginalSharesTextBox.Text))

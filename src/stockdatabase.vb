@@ -25,7 +25,7 @@ Public Class stockdatabase
         DataGridView1.Columns.Item(1).HeaderText = "Symbol"
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub stockdatabase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         State = StateEnum.StateIdle
         StateChange()
         Try
@@ -197,7 +197,7 @@ Public Class stockdatabase
 
     End Sub
 
-    Private Sub closebutton_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Me.Close()
     End Sub
 

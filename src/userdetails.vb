@@ -30,7 +30,7 @@ Public Class userdetails
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub userdetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
 
@@ -158,7 +158,7 @@ Public Class userdetails
                         dr("Password") = hashpassword(PasswordTextBox.Text)
                         dst.Tables("users").Rows.Add(dr)
 
-                        Dim da2 As New OleDbCommandBuilder(da)
+                        Dim cBuilder As New OleDbCommandBuilder(da)
                         da.Update(dst, "users")
 
                         MsgBox("New record has been added", MsgBoxStyle.Information)
