@@ -403,10 +403,9 @@ Public Class Addtrade
             com.CommandText = "Delete from `Trades` where pktradeid = ?"
             com.Parameters.Clear()
             com.Parameters.AddWithValue("@pktradeid", tradeid)
-            Dim answer As DialogResult = New DialogResult()
             ' MsgBox returns MsgBoxResult, and the comparison with DialogResult.Yes works because
             ' both enums give Yes the value 6.
-            answer = MsgBox("Are you Sure You want to Delete ", vbYesNo, "Confirmation")
+            Dim answer As DialogResult = MsgBox("Are you Sure You want to Delete ", vbYesNo, "Confirmation")
 
             If answer = DialogResult.Yes Then
                 ' Deleting a trade does not reverse its effect on the Equity figures.

@@ -110,37 +110,37 @@ Public Class TechnicalRecommendation
                 Case "MACD"
                     ' TA-Lib fills three MACD outputs: the MACD line, the signal line and the
                     ' histogram. runmacd reads only the MACD line.
-                    Core.Macd(0, ji - 1, stockclose, CInt(My.Settings.MACDlen1), CInt(My.Settings.MACDlen2), CInt(My.Settings.MACDlen3), begidx, nbelement, resultout1, resultout2, resultout3)
+                    Core.Macd(0, ji - 1, stockclose, My.Settings.MACDlen1, My.Settings.MACDlen2, My.Settings.MACDlen3, begidx, nbelement, resultout1, resultout2, resultout3)
                     resultout1 = onbars(resultout1, begidx, nbelement)
                     runmacd()
                 Case "CCI"
-                    Core.Cci(0, ji - 1, stockhigh, stocklow, stockclose, CInt(My.Settings.ccilen), begidx, nbelement, resultout1)
+                    Core.Cci(0, ji - 1, stockhigh, stocklow, stockclose, My.Settings.ccilen, begidx, nbelement, resultout1)
                     resultout1 = onbars(resultout1, begidx, nbelement)
                     runcci()
                 Case "ROC"
-                    Core.Roc(0, ji - 1, stockclose, CInt(My.Settings.ROClen), begidx, nbelement, resultout1)
+                    Core.Roc(0, ji - 1, stockclose, My.Settings.ROClen, begidx, nbelement, resultout1)
                     resultout1 = onbars(resultout1, begidx, nbelement)
                     runroc()
                 Case "RSI"
-                    Core.Rsi(0, ji - 1, stockclose, CInt(My.Settings.rsilen), begidx, nbelement, resultout1)
+                    Core.Rsi(0, ji - 1, stockclose, My.Settings.rsilen, begidx, nbelement, resultout1)
                     resultout1 = onbars(resultout1, begidx, nbelement)
                     runrsi()
                 Case "Stoch"
                     ' %K over the usual 14 bars, slowed over stochslow bars, and its %D signal line.
-                    Core.Stoch(0, ji - 1, stockhigh, stocklow, stockclose, 14, CInt(My.Settings.stochslow), TicTacTec.TA.Library.Core.MAType.Sma, CInt(My.Settings.stochslow), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1, resultout2)
+                    Core.Stoch(0, ji - 1, stockhigh, stocklow, stockclose, 14, My.Settings.stochslow, TicTacTec.TA.Library.Core.MAType.Sma, My.Settings.stochslow, TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1, resultout2)
                     resultout1 = onbars(resultout1, begidx, nbelement)
                     resultout2 = onbars(resultout2, begidx, nbelement)
                     runstoch()
                 Case "Moving Average"
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1)
+                    Core.MovingAverage(0, ji - 1, stockclose, My.Settings.Avglen1, TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout1)
                     resultout1 = onbars(resultout1, begidx, nbelement)
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout2)
+                    Core.MovingAverage(0, ji - 1, stockclose, My.Settings.Avglen2, TicTacTec.TA.Library.Core.MAType.Sma, begidx, nbelement, resultout2)
                     resultout2 = onbars(resultout2, begidx, nbelement)
                     runmovavg()
                 Case "Exponential MA"
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen1), TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout1)
+                    Core.MovingAverage(0, ji - 1, stockclose, My.Settings.Avglen1, TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout1)
                     resultout1 = onbars(resultout1, begidx, nbelement)
-                    Core.MovingAverage(0, ji - 1, stockclose, CInt(My.Settings.Avglen2), TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout2)
+                    Core.MovingAverage(0, ji - 1, stockclose, My.Settings.Avglen2, TicTacTec.TA.Library.Core.MAType.Ema, begidx, nbelement, resultout2)
                     resultout2 = onbars(resultout2, begidx, nbelement)
                     runexpmov()
                 ' With no indicator chosen, the grid is left as it was.

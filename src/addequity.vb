@@ -118,7 +118,6 @@ Public Class addequity
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savebutton.Click
         Dim query As String
-        Dim query1 As String
         Dim cashflow As Single
         Dim originalprice As Single
         Dim originalshare As Single
@@ -188,9 +187,7 @@ Public Class addequity
 
             query += "fkequityid,pricepershare,commission,tradedshares,tradedate,buyselltype,equitysymbol,portname"
             query += ") Values ("
-            query1 = "?,?,?,?,?,'Buy',?,?)"
-
-            query += query1
+            query += "?,?,?,?,?,'Buy',?,?)"
             ' Any earlier trades under the new holding's id are removed first, so its opening Buy
             ' trade is the only one left.
             com.CommandText = "delete from trades where fkequityid=?"
@@ -312,7 +309,7 @@ Public Class addequity
                 Return
             End If
 
-            Dim index As Object = currentRow.ViewInfo.CurrentIndex
+            Dim index As Integer = currentRow.ViewInfo.CurrentIndex
 
             If DataGridView1.Rows.Count = 0 Then
                 Return
@@ -321,7 +318,7 @@ Public Class addequity
             com.Parameters.Clear()
             ' Cell 1 is the hidden fkportfolioid column. It is used to show the row's portfolio
             ' name in the combo.
-            com.Parameters.AddWithValue("pkportfolioid", DataGridView1.Rows(CInt(index)).Cells(1).Value)
+            com.Parameters.AddWithValue("pkportfolioid", DataGridView1.Rows(index).Cells(1).Value)
             reader = com.ExecuteReader
             reader.Read()
             cmbportid.Text = reader.Item(0)

@@ -141,10 +141,9 @@ Public Class stockdatabase
                             End If
                         End If
                     Next
-                    Dim sqllen = Sql.Length
                     ' Drops the trailing comma, e.g. "set Name = ?,Yahoonse = ?," becomes "set
                     ' Name = ?,Yahoonse = ?".
-                    Sql = Sql.Remove(sqllen - 1, 1)
+                    Sql = Sql.Remove(Sql.Length - 1, 1)
                     cmdSql = " WHERE yahoonse = ?"
                     ' OleDb binds parameters by position, not name, so the WHERE value must be
                     ' added after all SET values. It is the symbol the row had before the edit.
@@ -184,10 +183,7 @@ Public Class stockdatabase
         ' The parameter is prepared before confirmation; nothing runs unless the user answers Yes.
         com.Parameters.AddWithValue("@yahoonse", YahoonseTextBox.Text)
 
-        Dim DelOK As DialogResult
-        DelOK = DialogResult.None
-
-        DelOK = MsgBox("Are you Sure You want to Delete " & NameTextBox.Text, MsgBoxStyle.YesNo, "Confirmation")
+        Dim DelOK As DialogResult = MsgBox("Are you Sure You want to Delete " & NameTextBox.Text, MsgBoxStyle.YesNo, "Confirmation")
 
         If DelOK = Windows.Forms.DialogResult.Yes Then
             com.Connection = conn

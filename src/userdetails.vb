@@ -177,12 +177,8 @@ Public Class userdetails
                     End Try
                 Case StateEnum.StateEdit
                     Try
-                        Dim str As String
-                        str = "update users set [Password]=?, lastname=?, firstname=?, mintradeamount=?, brokerfee=?, beginningcash=?, basecashpercent=? where LoginID=?"
                         com.Connection = conn
-
-
-                        com.CommandText = str
+                        com.CommandText = "update users set [Password]=?, lastname=?, firstname=?, mintradeamount=?, brokerfee=?, beginningcash=?, basecashpercent=? where LoginID=?"
                         com.Parameters.Clear()
                         ' A password left as loaded keeps its stored hash; a new one is hashed.
                         com.Parameters.AddWithValue("?", If(PasswordTextBox.Text = dst.Tables("users").Rows(Me.DataGridView1.CurrentRow.Index)("Password", DataRowVersion.Original).ToString, PasswordTextBox.Text, hashpassword(PasswordTextBox.Text)))
