@@ -16,12 +16,12 @@ Public Class onlineusers
                 mysqlconn.Open()
             End If
 
-            ' A new DataSet on each load keeps the "equity" table from adding rows to those from
+            ' A new DataSet on each load keeps the "jos_users" table from adding rows to those from
             ' an earlier fill.
             dst = New DataSet
             da = New MySqlDataAdapter("select name,username,lastsmartstocklogin,hits,email from jos_users where hits > 0", mysqlconn)
-            da.Fill(dst, "equity")
-            dataGridView1.DataSource = dst.Tables("equity")
+            da.Fill(dst, "jos_users")
+            dataGridView1.DataSource = dst.Tables("jos_users")
             Label1.Text = "No of users are " & dataGridView1.RowCount
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "error")

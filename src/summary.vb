@@ -40,7 +40,6 @@ Public Class summary
             ' the grid is simply left unbound.
             If My.Computer.FileSystem.FileExists(path) Then
 
-                Dim file_path As String = path
                 Dim delimiter As String = ","
 
                 ' temptable is replaced on every load or click, so each grid is bound to its own
@@ -49,7 +48,7 @@ Public Class summary
                 temptable.Columns.Add("Symbol")
                 temptable.Columns.Add("Gain/Loss")
 
-                Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+                Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
                     MyReader.SetDelimiters(delimiter)
                     Dim rowcount As Integer = 0
@@ -106,14 +105,13 @@ Public Class summary
     Private Sub Top_loosers(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem2.Click
 
         If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
-        Dim file_path As String = path
         Dim delimiter As String = ","
 
         temptable = New DataTable
         temptable.Columns.Add("Symbol")
         temptable.Columns.Add("Gain/Loss")
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
             MyReader.SetDelimiters(delimiter)
             Dim rowcount As Integer = 0
@@ -145,14 +143,13 @@ Public Class summary
     Private Sub Volume_hitter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem3.Click
 
         If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
-        Dim file_path As String = path
         Dim delimiter As String = ","
 
         temptable = New DataTable
         temptable.Columns.Add("Symbol")
         temptable.Columns.Add("Gain/Loss")
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
             MyReader.SetDelimiters(delimiter)
             Dim rowcount As Integer = 0
@@ -181,14 +178,13 @@ Public Class summary
 
     Private Sub weekly_gainer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem4.Click
         If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
-        Dim file_path As String = path
         Dim delimiter As String = ","
 
         temptable = New DataTable
         temptable.Columns.Add("Symbol")
         temptable.Columns.Add("Gain/Loss")
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
             MyReader.SetDelimiters(delimiter)
             Dim rowcount As Integer = 0
@@ -220,14 +216,13 @@ Public Class summary
     Private Sub weekly_looser(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem5.Click
 
         If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
-        Dim file_path As String = path
         Dim delimiter As String = ","
 
         temptable = New DataTable
         temptable.Columns.Add("Symbol")
         temptable.Columns.Add("Gain/Loss")
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
             MyReader.SetDelimiters(delimiter)
             Dim rowcount As Integer = 0
@@ -258,14 +253,13 @@ Public Class summary
     Private Sub Monthly_gainer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem6.Click
 
         If Not My.Computer.FileSystem.FileExists(path) Then Exit Sub
-        Dim file_path As String = path
         Dim delimiter As String = ","
 
         temptable = New DataTable
         temptable.Columns.Add("Symbol")
         temptable.Columns.Add("Gain/Loss")
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(path)
 
             MyReader.SetDelimiters(delimiter)
             Dim rowcount As Integer = 0

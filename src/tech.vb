@@ -123,7 +123,7 @@ Public Class Stock
         End Set
     End Property
 
-    Public Property MCADValue() As Single
+    Public Property MACDValue() As Single
         Get
             Return mMACD
         End Get
