@@ -245,19 +245,16 @@ Public Class texthandling
     ''' message, focuses it and returns False. Text made only of spaces counts as filled.
     ''' </summary>
     Public Function Empty_Checks(ByRef frm As Form) As Boolean
-        Dim mValue As Object
         For Each X As Control In frm.Controls
             If TypeOf X Is TextBox Or TypeOf X Is ComboBox Then
                 If X.Text = "" Then
 
                     MsgBox(X.Name + " is empty. Please complete the field.", MsgBoxStyle.Exclamation)
-                    mValue = True
                     X.Focus()
                     Return False
                 End If
             End If
         Next
-        mValue = False
         Return True
     End Function
 
