@@ -40,14 +40,14 @@ Public Class Priceqty
             Dim stockqty() As Double = t.getCol(3)
             c.yAxis().setTitle("Price")
             c.yAxis2().setTitle("Stock Qty")
-            Dim ax As ChartDirector.LineLayer = c.addLineLayer(price, &HC00000)
-            ax.setHTMLImageMap("", "", "title='Price:{value}'")
-            ax.setLineWidth(3)
-            Dim ax1 As ChartDirector.BarLayer = c.addBarLayer(stockqty, &HC000)
+            Dim lines As ChartDirector.LineLayer = c.addLineLayer(price, &HC00000)
+            lines.setHTMLImageMap("", "", "title='Price:{value}'")
+            lines.setLineWidth(3)
+            Dim bars As ChartDirector.BarLayer = c.addBarLayer(stockqty, &HC000)
             ' The bars are moved to the right axis so share counts do not share a scale with
             ' prices.
-            ax1.setUseYAxis2()
-            ax1.setHTMLImageMap("", "", "title='Stock Qty:{value} Shares'")
+            bars.setUseYAxis2()
+            bars.setHTMLImageMap("", "", "title='Stock Qty:{value} Shares'")
 
 
             ' With fewer than two rows there is no date range to compute, so the form closes and
